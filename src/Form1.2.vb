@@ -181,16 +181,7 @@ Partial Public Class Form1
             Exit Sub
         End Try
 
-        Me.TransactionsBindingSource.DataSource = Me.AccountBindingSource
-        Me.TransactionsBindingSource.DataMember = "accounttransactions"
-        Me.TransactionsBindingSource.Sort = "account, [date] DESC, seq DESC"
-
-        Me.Budget_transBindingSource.DataSource = Me.TransactionsBindingSource
-        Me.Budget_transBindingSource.DataMember = "transactionsbudget_trans"
-
-        Me.SorderBindingSource.DataSource = Me.AccountBindingSource
-        Me.SorderBindingSource.DataMember = "accountsorder"
-        Me.SorderBindingSource.Sort = "socurrent desc, sodescription"
+        BindAccountLists()
 
         AccountBindingSource.Sort = "bankname"
         AccountBindingSource1.Sort = "bankname"
@@ -246,6 +237,25 @@ Partial Public Class Form1
 
     End Sub
 
+    ''' <summary>
+    ''' Binds the transactions, their allocations and the payments to the current account. Under Mono a binding source that
+    ''' follows a relation has no sortable list while the account table is empty, so this waits for
+    ''' the first account to bind them.
+    ''' </summary>
+    Friend Sub BindAccountLists()
+        If AccountBindingSource.Count = 0 Then Exit Sub
+        Me.TransactionsBindingSource.DataSource = Me.AccountBindingSource
+        Me.TransactionsBindingSource.DataMember = "accounttransactions"
+        Me.TransactionsBindingSource.Sort = "account, date DESC, seq DESC"
+
+        Me.Budget_transBindingSource.DataSource = Me.TransactionsBindingSource
+        Me.Budget_transBindingSource.DataMember = "transactionsbudget_trans"
+
+        Me.SorderBindingSource.DataSource = Me.AccountBindingSource
+        Me.SorderBindingSource.DataMember = "accountsorder"
+        Me.SorderBindingSource.Sort = "socurrent desc, sodescription"
+    End Sub
+
     'Our handler to trap unhandled exceptions in standard processes and threads, e.g. Reporting.
 
     Private Sub MYExHandler(ByVal sender As Object, ByVal e As UnhandledExceptionEventArgs)
@@ -280,7 +290,7 @@ Partial Public Class Form1
             ' Fix bug caused by changing date with a filter or condition that transaction being movedp to 
             ' another day so current row of datagrid no longer exists and new transactions is added there, 
             ' moving to a new record - date now just set as now date so still selected if change the filter back.
-            TransactionsDataGridView.CurrentCell = TransactionsDataGridView("mydate", TransactionsDataGridView.CurrentCell.RowIndex)
+            TransactionsDataGridView.CurrentCell = TransactionsDataGridView("MyDate", TransactionsDataGridView.CurrentCell.RowIndex)
         End If
 
         'NewSeq works on dataset not datagrid so no need to change, careful to remember this.

@@ -349,6 +349,7 @@ delincollection:
         NewRowData("interestonoff") = False
         NewRowData("interestpercent") = "0.00"
         Money_dataDataSet.Tables("account").Rows.Add(NewRowData)
+        If AccountBindingSource.Count = 1 Then BindAccountLists()
 
         ' The new row is located and made current so that the account just added is the one
         ' selected.

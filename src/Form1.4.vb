@@ -18,7 +18,7 @@ Partial Public Class Form1
         Dim x As Integer
         For x = 0 To TransactionsDataGridView.Rows.Count - 1 'find first ticked delete
             ' Only the first ticked row is used. Later ticked rows are ignored.
-            If TransactionsDataGridView.Item("checked", x).Value = True Then
+            If TransactionsDataGridView.Item("Checked", x).Value = True Then
                 ' Moving the binding source position also moves the grid's current row to the same
                 ' record.
                 TransactionsBindingSource.Position = x 'set grid and data position too
@@ -184,8 +184,8 @@ Partial Public Class Form1
         ' hold a non-zero debit or credit. It reads the row of CurrentCell, not e.RowIndex.
         If SorderDataGridView.Columns(e.ColumnIndex).Name = "bondacc" Then 'only one combo box field so 
             If (Not IsDBNull(e.FormattedValue)) And (Not e.FormattedValue = "") Then
-                If SorderDataGridView.Item("paymentdebit", SorderDataGridView.CurrentCell.RowIndex).Value = 0 Then
-                    If SorderDataGridView.Item("paymentcredit", SorderDataGridView.CurrentCell.RowIndex).Value = 0 Then
+                If SorderDataGridView.Item("PaymentDebit", SorderDataGridView.CurrentCell.RowIndex).Value = 0 Then
+                    If SorderDataGridView.Item("PaymentCredit", SorderDataGridView.CurrentCell.RowIndex).Value = 0 Then
                         MessageBox.Show("You must have a value in either the payment DEBIT or CREDIT fields if using the linked interest account feature!" & vbCrLf & vbCrLf & _
                                         "Note: To clear the linked account field right click on it while the field has the focus. To cancel adding a new payment press ESC.", "Error..")
                         e.Cancel = True
@@ -216,11 +216,11 @@ Partial Public Class Form1
 
             ' Both amounts over zero resets both to zero. Writing these cells raises
             ' CellValueChanged again, but then both are zero, so it does not repeat.
-            If SorderDataGridView.Item("paymentdebit", SorderDataGridView.CurrentCell.RowIndex).Value > 0.0 Then
-                If SorderDataGridView.Item("paymentcredit", SorderDataGridView.CurrentCell.RowIndex).Value > 0.0 Then
+            If SorderDataGridView.Item("PaymentDebit", SorderDataGridView.CurrentCell.RowIndex).Value > 0.0 Then
+                If SorderDataGridView.Item("PaymentCredit", SorderDataGridView.CurrentCell.RowIndex).Value > 0.0 Then
                     MessageBox.Show("You must not have a value in both the DEBIT and CREDIT fields!", "Error..")
-                    SorderDataGridView.Item("paymentcredit", SorderDataGridView.CurrentCell.RowIndex).Value = 0.0
-                    SorderDataGridView.Item("paymentdebit", SorderDataGridView.CurrentCell.RowIndex).Value = 0.0
+                    SorderDataGridView.Item("PaymentCredit", SorderDataGridView.CurrentCell.RowIndex).Value = 0.0
+                    SorderDataGridView.Item("PaymentDebit", SorderDataGridView.CurrentCell.RowIndex).Value = 0.0
                 Else
 
                 End If

@@ -533,7 +533,6 @@ Partial Class Form1
         '
         Me.BudgetBindingSource.DataMember = "budget"
         Me.BudgetBindingSource.DataSource = Me.Money_dataDataSet
-        Me.BudgetBindingSource.Sort = "description"
         '
         'BudgetTransValue
         '
@@ -2459,6 +2458,7 @@ Partial Class Form1
         Me.TableLayoutPanel1.PerformLayout()
         CType(Me.Budget_transDataGridView, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.BudgetBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.BudgetBindingSource.Sort = "description"
         Me.ContextMenuStrip2.ResumeLayout(False)
         CType(Me.Budget_transBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.TransactionsDataGridView, System.ComponentModel.ISupportInitialize).EndInit()

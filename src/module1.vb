@@ -54,8 +54,8 @@ Module Module1
                 Dim tempdec As Decimal
                 iAmOK = Decimal.TryParse(Form1.InterestpercentTextBox.Text, tempdec)
                 If iAmOK Then
-                    If Form1.TransactionsDataGridView.Item("balance", 0).Value > 0 Then
-                        Form1.TextBox6.Text = Format((Form1.TransactionsDataGridView.Item("balance", 0).Value * Form1.InterestpercentTextBox.Text / 100) / 12, "currency")
+                    If Form1.TransactionsDataGridView.Item("Balance", 0).Value > 0 Then
+                        Form1.TextBox6.Text = Format((Form1.TransactionsDataGridView.Item("Balance", 0).Value * Form1.InterestpercentTextBox.Text / 100) / 12, "currency")
                     Else
                         Form1.TextBox6.Text = "0.00"
                     End If
@@ -1062,15 +1062,15 @@ skipbud:
         End If
 
         If cell = "creditfield" Then
-            Form1.TransactionsDataGridView.Item("debit", Form1.TransactionsDataGridView.CurrentCell.RowIndex).Value = 0.0
-            Form1.TransactionsDataGridView.Item("credit", Form1.TransactionsDataGridView.CurrentCell.RowIndex).Value = Clipboard.GetText()
-            Form1.TransactionsDataGridView.CurrentCell = Form1.TransactionsDataGridView.Item("description", Form1.TransactionsDataGridView.CurrentCell.RowIndex)
+            Form1.TransactionsDataGridView.Item("Debit", Form1.TransactionsDataGridView.CurrentCell.RowIndex).Value = 0.0
+            Form1.TransactionsDataGridView.Item("Credit", Form1.TransactionsDataGridView.CurrentCell.RowIndex).Value = Clipboard.GetText()
+            Form1.TransactionsDataGridView.CurrentCell = Form1.TransactionsDataGridView.Item("Description", Form1.TransactionsDataGridView.CurrentCell.RowIndex)
         End If
 
         If cell = "debitfield" Then
-            Form1.TransactionsDataGridView.Item("credit", Form1.TransactionsDataGridView.CurrentCell.RowIndex).Value = 0.0
-            Form1.TransactionsDataGridView.Item("debit", Form1.TransactionsDataGridView.CurrentCell.RowIndex).Value = Clipboard.GetText()
-            Form1.TransactionsDataGridView.CurrentCell = Form1.TransactionsDataGridView.Item("description", Form1.TransactionsDataGridView.CurrentCell.RowIndex)
+            Form1.TransactionsDataGridView.Item("Credit", Form1.TransactionsDataGridView.CurrentCell.RowIndex).Value = 0.0
+            Form1.TransactionsDataGridView.Item("Debit", Form1.TransactionsDataGridView.CurrentCell.RowIndex).Value = Clipboard.GetText()
+            Form1.TransactionsDataGridView.CurrentCell = Form1.TransactionsDataGridView.Item("Description", Form1.TransactionsDataGridView.CurrentCell.RowIndex)
         End If
 
         If cell = "budgetfield" Then
@@ -1422,13 +1422,13 @@ bondfound:
 
     Sub DoDateFormats()
         If My.Settings.DateFormat = "MMDDYYYY" Then
-            Form1.TransactionsDataGridView.Columns("mydate").DefaultCellStyle.Format = ("MM/dd/yyyy")
+            Form1.TransactionsDataGridView.Columns("MyDate").DefaultCellStyle.Format = ("MM/dd/yyyy")
             Form1.SorderDataGridView.Columns("PaymentsStartDate").DefaultCellStyle.Format = ("MM/dd/yyyy")
             Form1.SorderDataGridView.Columns("PaymentsEndDate").DefaultCellStyle.Format = ("MM/dd/yyyy")
             Form1.SorderDataGridView.Columns("PaymentsNextDate").DefaultCellStyle.Format = ("MM/dd/yyyy")
         End If
         If My.Settings.DateFormat = "DDMMYYYY" Then
-            Form1.TransactionsDataGridView.Columns("mydate").DefaultCellStyle.Format = ("dd/MM/yyyy")
+            Form1.TransactionsDataGridView.Columns("MyDate").DefaultCellStyle.Format = ("dd/MM/yyyy")
             Form1.SorderDataGridView.Columns("PaymentsStartDate").DefaultCellStyle.Format = ("dd/MM/yyyy")
             Form1.SorderDataGridView.Columns("PaymentsEndDate").DefaultCellStyle.Format = ("dd/MM/yyyy")
             Form1.SorderDataGridView.Columns("PaymentsNextDate").DefaultCellStyle.Format = ("dd/MM/yyyy")

@@ -267,7 +267,6 @@ Partial Class movecopy
         '
         Me.BudgetBindingSource.DataMember = "budget"
         Me.BudgetBindingSource.DataSource = Me.Money_dataDataSet
-        Me.BudgetBindingSource.Sort = "description"
         '
         'DateTimePicker1
         '
@@ -505,6 +504,7 @@ Partial Class movecopy
         CType(Me.AccountBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.Money_dataDataSet, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.BudgetBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.BudgetBindingSource.Sort = "description"
         Me.GroupBox1.ResumeLayout(False)
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)

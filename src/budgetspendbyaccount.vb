@@ -1,0 +1,35 @@
+''' <summary>
+''' Typed wrapper over the report embedded as budgetspendbyaccount.rpt. The overridden properties ignore anything
+''' assigned to them.
+''' </summary>
+Public Class budgetspendbyaccount
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "budgetspendbyaccount.rpt"
+        End Get
+        Set(ByVal value As String)
+            ' Do nothing
+        End Set
+    End Property
+
+    Public Overrides Property NewGenerator() As Boolean
+        Get
+            Return True
+        End Get
+        Set(ByVal Value As Boolean)
+            'Do nothing
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "PFM.budgetspendbyaccount.rpt"
+        End Get
+        Set(ByVal value As String)
+            ' Do nothing
+        End Set
+    End Property
+
+End Class

@@ -1,0 +1,37 @@
+''' <summary>The connection string Form1_Load decrypts, and the leap-year rule of variable payments.</summary>
+Public Class ConnectionStringTests
+
+    Private Shared Function Encrypt(ByVal text As String) As String
+        Return PFM.Module1.RijndaelSimple.Encrypt(text, PFM.Module1.EncryptionKey, "SALT_VALUE_HERE", "MD5", 1, "INIT_VECTOR_16CH", 256)
+    End Function
+
+    Private Shared Function Decrypt(ByVal cipher As String) As String
+        Return PFM.Module1.RijndaelSimple.Decrypt(cipher, PFM.Module1.EncryptionKey, "SALT_VALUE_HERE", "MD5", 1, "INIT_VECTOR_16CH", 256)
+    End Function
+
+    <Fact>
+    Sub ShippedConnectionStringDecryptsToThePlainDatabase()
+        Dim shipped As String = CStr(Settings.Properties("connstring").DefaultValue)
+        Assert.Equal("money_data2.sdf;Password=", Decrypt(shipped))
+        Assert.Equal(shipped, Encrypt("money_data2.sdf;Password="))
+    End Sub
+
+    <Fact>
+    Sub AlteredCipherTextGivesNothing()
+        Dim bytes() As Byte = Convert.FromBase64String(Encrypt("money_data2.sdf;Password=secret"))
+        bytes(bytes.Length - 1) = bytes(bytes.Length - 1) Xor CByte(&H5A)
+        Assert.Null(Decrypt(Convert.ToBase64String(bytes)))
+    End Sub
+
+    <Fact>
+    Sub DaysInYearCountsTheLeapYearThatTheFinancialYearEndsIn()
+        PFM.Module1.getdaysinyear(2023, 4)
+        Assert.Equal(366, PFM.Module1.res)
+        PFM.Module1.getdaysinyear(2024, 3)
+        Assert.Equal(366, PFM.Module1.res)
+        PFM.Module1.getdaysinyear(2023, 3)
+        Assert.Equal(365, PFM.Module1.res)
+        PFM.Module1.getdaysinyear(2024, 4)
+        Assert.Equal(365, PFM.Module1.res)
+    End Sub
+End Class

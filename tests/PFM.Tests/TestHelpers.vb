@@ -1,0 +1,121 @@
+Imports System.Data.SQLite
+Imports System.IO
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Starts the program's own parts as PFM.My.MyApplication does, on a fresh database beside the
+''' tests, and answers the dialogs they open.
+''' </summary>
+Friend Module TestHelpers
+
+    Friend ReadOnly Property Forms As PFM.My.MyProject.MyForms
+        Get
+            Return PFM.My.MyProject.Forms
+        End Get
+    End Property
+
+    Friend ReadOnly Property Settings As PFM.My.MySettings
+        Get
+            Return PFM.My.MySettings.Default
+        End Get
+    End Property
+
+    Friend ReadOnly DatabaseFile As String = AppDomain.CurrentDomain.BaseDirectory & "money_data2.sdf"
+
+    ''' <summary>Closes every form of the last test and makes money_data2.sdf anew from money_data2.sql.</summary>
+    Sub FreshDatabase(ParamArray sql() As String)
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Dispose()
+        Next
+        Forms.Form1 = Nothing
+        If File.Exists(DatabaseFile) Then File.Delete(DatabaseFile)
+        RunSql(File.ReadAllText(AppDomain.CurrentDomain.BaseDirectory & "money_data2.sql"))
+        For Each statement As String In sql
+            RunSql(statement)
+        Next
+        Settings.TipOfTheDay = False
+        Settings.AutoPayments = False
+        PFM.Module1.highestdeletedseq = 0
+    End Sub
+
+    Sub RunSql(ByVal sql As String)
+        Using conn As New SQLiteConnection("data source=" & DatabaseFile), cmd As New SQLiteCommand(sql, conn)
+            conn.Open()
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    Function QueryScalar(ByVal sql As String) As Object
+        Using conn As New SQLiteConnection("data source=" & DatabaseFile), cmd As New SQLiteCommand(sql, conn)
+            conn.Open()
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    ''' <summary>Shows the main window, as the program's start does, and lets it finish loading.</summary>
+    Function StartForm1() As PFM.Form1
+        Dim main As PFM.Form1 = Forms.Form1
+        main.Show()
+        Pump()
+        Return main
+    End Function
+
+    Sub Pump()
+        For i As Integer = 1 To 5
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Next
+    End Sub
+
+    Function Find(Of T As Control)(ByVal parent As Control) As T
+        For Each c As Control In parent.Controls
+            If TypeOf c Is T Then Return CType(c, T)
+            Dim inner As T = Find(Of T)(c)
+            If inner IsNot Nothing Then Return inner
+        Next
+        Return Nothing
+    End Function
+End Module
+
+''' <summary>
+''' Answers, in turn, each modal window the program opens while it lives: a DialogResult closes it
+''' with that result, a String is typed into its first text box and its first button pressed. The
+''' captions of the windows answered are kept; a window with no answer left gets OK.
+''' </summary>
+Friend Class DialogAnswers
+    Implements IDisposable
+
+    Private WithEvents Ticker As New Timer With {.Interval = 40}
+    Private ReadOnly answers As New Queue(Of Object)
+    Private ReadOnly answered As New HashSet(Of Form)
+    Friend ReadOnly Captions As New List(Of String)
+
+    Sub New(ByVal ParamArray answers() As Object)
+        For Each a As Object In answers
+            Me.answers.Enqueue(a)
+        Next
+        Ticker.Start()
+    End Sub
+
+    Private Sub Ticker_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Ticker.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If Not f.Modal OrElse Not f.Visible OrElse answered.Contains(f) Then Continue For
+            answered.Add(f)
+            Captions.Add(f.Text)
+            Dim answer As Object = If(answers.Count > 0, answers.Dequeue(), DialogResult.OK)
+            If TypeOf answer Is String Then
+                Find(Of TextBox)(f).Text = CStr(answer)
+                Find(Of Button)(f).PerformClick()
+            Else
+                f.DialogResult = CType(answer, DialogResult)
+            End If
+            Exit For
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ticker.Stop()
+        Ticker.Dispose()
+    End Sub
+End Class

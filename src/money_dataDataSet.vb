@@ -182,6 +182,15 @@ Partial Public Class money_dataDataSet
             Return CType(Rows.Find(seq), budget_transRow)
         End Function
 
+        ''' <summary>
+        ''' The allocation grid's empty new row, which Mono's grid adds to its list as soon as the row
+        ''' is current, is not kept when an EndEdit commits it with no budget and no value.
+        ''' </summary>
+        Protected Overrides Sub OnRowChanged(ByVal e As DataRowChangeEventArgs)
+            MyBase.OnRowChanged(e)
+            If e.Action = DataRowAction.Add AndAlso IsDBNull(e.Row("budget_desc")) AndAlso IsDBNull(e.Row("value")) Then e.Row.Delete()
+        End Sub
+
         Protected Overrides Function GetRowType() As Type
             Return GetType(budget_transRow)
         End Function

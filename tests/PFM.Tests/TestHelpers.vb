@@ -88,7 +88,7 @@ Friend Class DialogAnswers
 
     Private WithEvents Ticker As New Timer With {.Interval = 40}
     Private ReadOnly answers As New Queue(Of Object)
-    Private ReadOnly answered As New HashSet(Of Form)
+    Private ReadOnly pending As New HashSet(Of Form)
     Friend ReadOnly Captions As New List(Of String)
 
     Sub New(ByVal ParamArray answers() As Object)
@@ -99,19 +99,23 @@ Friend Class DialogAnswers
     End Sub
 
     Private Sub Ticker_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Ticker.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If Not f.Modal OrElse Not f.Visible OrElse answered.Contains(f) Then Continue For
-            answered.Add(f)
-            Captions.Add(f.Text)
-            Dim answer As Object = If(answers.Count > 0, answers.Dequeue(), DialogResult.OK)
-            If TypeOf answer Is String Then
-                Find(Of TextBox)(f).Text = CStr(answer)
-                Find(Of Button)(f).PerformClick()
-            Else
-                f.DialogResult = CType(answer, DialogResult)
-            End If
-            Exit For
-        Next
+        Dim f As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(w) w.Modal AndAlso w.Visible)
+        If f Is Nothing OrElse pending.Contains(f) Then Exit Sub
+        pending.Add(f)
+        Captions.Add(f.Text)
+        Dim answer As Object = If(answers.Count > 0, answers.Dequeue(), DialogResult.OK)
+        ' Answered after this tick, so that a window the answer opens is answered too.
+        f.BeginInvoke(New Action(Sub() GiveAnswer(f, answer)))
+    End Sub
+
+    Private Sub GiveAnswer(ByVal f As Form, ByVal answer As Object)
+        If TypeOf answer Is String Then
+            TestHelpers.Find(Of TextBox)(f).Text = CStr(answer)
+            TestHelpers.Find(Of Button)(f).PerformClick()
+        Else
+            f.DialogResult = CType(answer, DialogResult)
+        End If
+        pending.Remove(f)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

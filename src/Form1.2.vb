@@ -240,10 +240,16 @@ Partial Public Class Form1
     ''' <summary>
     ''' Binds the transactions, their allocations and the payments to the current account. Under Mono a binding source that
     ''' follows a relation has no sortable list while the account table is empty, so this waits for
-    ''' the first account to bind them.
+    ''' the first account to bind them, with the grids let go of their lists meanwhile; and Mono's
+    ''' account box loses the current account when the table is filled, so it is shown again.
     ''' </summary>
     Friend Sub BindAccountLists()
         If AccountBindingSource.Count = 0 Then Exit Sub
+        ComboBox1.SelectedIndex = AccountBindingSource.Position
+        Budget_transDataGridView.AllowUserToAddRows = False
+        TransactionsDataGridView.DataSource = Nothing
+        Budget_transDataGridView.DataSource = Nothing
+        SorderDataGridView.DataSource = Nothing
         Me.TransactionsBindingSource.DataSource = Me.AccountBindingSource
         Me.TransactionsBindingSource.DataMember = "accounttransactions"
         Me.TransactionsBindingSource.Sort = "account, date DESC, seq DESC"
@@ -254,6 +260,23 @@ Partial Public Class Form1
         Me.SorderBindingSource.DataSource = Me.AccountBindingSource
         Me.SorderBindingSource.DataMember = "accountsorder"
         Me.SorderBindingSource.Sort = "socurrent desc, sodescription"
+        TransactionsDataGridView.DataSource = TransactionsBindingSource
+        Budget_transDataGridView.DataSource = Budget_transBindingSource
+        SorderDataGridView.DataSource = SorderBindingSource
+    End Sub
+
+    ''' <summary>
+    ''' Mono's grid fails when the list under its new row changes, as the allocations do whenever
+    ''' another transaction becomes current; so the allocation grid offers its new row only while
+    ''' it has the focus.
+    ''' </summary>
+    Private Sub Budget_transDataGridView_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Budget_transDataGridView.Enter
+        Budget_transDataGridView.AllowUserToAddRows = True
+    End Sub
+
+    Private Sub Budget_transDataGridView_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Budget_transDataGridView.Leave
+        Budget_transDataGridView.EndEdit()
+        Budget_transDataGridView.AllowUserToAddRows = False
     End Sub
 
     'Our handler to trap unhandled exceptions in standard processes and threads, e.g. Reporting.

@@ -93,7 +93,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
+    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click, DeleteTransactionToolStripMenuItem.Click
         'deletes the selected transaction row... 
         EndEdit()
         Dim i, j As Int32

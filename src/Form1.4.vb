@@ -293,7 +293,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub UndeleteTransactionsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
-            Handles UndeleteTransactionsToolStripMenuItem.Click
+            Handles UndeleteTransactionsToolStripMenuItem.Click, UndeleteTransactionsToolStripMenuItem1.Click
         EndEdit()
         undotransactions.Show()
     End Sub
@@ -308,7 +308,7 @@ Partial Public Class Form1
         prefs.Show()
     End Sub
 
-    Private Sub CalendarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CalendarToolStripMenuItem.Click
+    Private Sub CalendarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CalendarToolStripMenuItem.Click, Label4.Click
         EndEdit()
 
         If MonthCalendar1.Visible = True Then

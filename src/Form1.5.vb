@@ -470,12 +470,12 @@ A:
         EndEdit()
     End Sub
 
-    Private Sub CopyMoveTransactionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyMoveTransactionToolStripMenuItem.Click
+    Private Sub CopyMoveTransactionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyMoveTransactionToolStripMenuItem.Click, CopyMoveTransactionToolStripMenuItem1.Click
         EndEdit()
         movecopy.Show()
     End Sub
 
-    Private Sub AddTransactionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddTransactionToolStripMenuItem.Click
+    Private Sub AddTransactionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddTransactionToolStripMenuItem.Click, AddTransactionToolStripMenuItem1.Click
         EndEdit()
         ToolStripButton1_Click(Nothing, Nothing)
     End Sub
@@ -548,6 +548,67 @@ A:
             BudgetTableAdapter.Update(Money_dataDataSet.budget)
         Catch ex As Exception
             MessageBox.Show("An error has occured saving budget table." & ex.Message, "Budget save error...", MessageBoxButtons.OK)
+        End Try
+    End Sub
+
+    Private Sub Form1_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        FinishedLoading = True
+        MainFormLoadingComplete = True
+    End Sub
+
+    ''' <summary>
+    ''' Runs once, just after the window is shown, so the messages of due payments come over it.
+    ''' </summary>
+    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        Timer1.Enabled = False
+        If My.Settings.AutoPayments = True Then
+            DoPayments(Nothing, Today)
+        End If
+    End Sub
+
+    Private Sub ImportPreviousDatabaseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportPreviousDatabaseToolStripMenuItem.Click
+        EndEdit()
+        import.Show()
+    End Sub
+
+    Private Sub CompactDbToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CompactDbToolStripMenuItem.Click
+        EndEdit()
+        DoSave()
+        Try
+            Dim engine As New SqlCeEngine(myconnection)
+            engine.Compact(Nothing)
+            MessageBox.Show("PFM's database has been compacted.", "Compact Db...", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Catch ex As Exception
+            MessageBox.Show("A problem has occured compacting PFM's database!" & vbCrLf & vbCrLf & ex.Message, "Db Error...", MessageBoxButtons.OK)
+        End Try
+    End Sub
+
+    Private Sub DeleteAllocationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteAllocationToolStripMenuItem.Click
+        Budget_transDataGridView.EndEdit()
+        If Budget_transBindingSource.Count = 0 Then Exit Sub
+        Budget_transBindingSource.RemoveCurrent()
+        CalcBudgetTransUnAllocated()
+    End Sub
+
+    Private Sub TotalSlectedTransactionsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TotalSlectedTransactionsToolStripMenuItem.Click
+        EndEdit()
+        Dim credit As Decimal = 0
+        Dim debit As Decimal = 0
+        For Each row As DataGridViewRow In TransactionsDataGridView.SelectedRows
+            If Not IsDBNull(row.Cells("Credit").Value) Then credit = credit + row.Cells("Credit").Value
+            If Not IsDBNull(row.Cells("Debit").Value) Then debit = debit + row.Cells("Debit").Value
+        Next
+        MessageBox.Show(TransactionsDataGridView.SelectedRows.Count & " transactions selected." & vbCrLf & vbCrLf & _
+                        "Credit: " & Format(credit, "Currency") & vbCrLf & _
+                        "Debit: " & Format(debit, "Currency") & vbCrLf & _
+                        "Total: " & Format(credit - debit, "Currency"), "Total Selected Transactions", MessageBoxButtons.OK, MessageBoxIcon.Information)
+    End Sub
+
+    Private Sub DonateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DonateToolStripMenuItem.Click
+        Try
+            System.Diagnostics.Process.Start("http://www.pfm-website.example/index.html")
+        Catch
+            'Try statement that doesn't work, so do nothing, stops error raised.
         End Try
     End Sub
 End Class

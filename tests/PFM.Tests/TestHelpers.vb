@@ -34,6 +34,7 @@ Friend Module TestHelpers
         For Each statement As String In sql
             RunSql(statement)
         Next
+        Settings.UpgradeSettings = False
         Settings.TipOfTheDay = False
         Settings.AutoPayments = False
         PFM.Module1.highestdeletedseq = 0
@@ -61,8 +62,8 @@ Friend Module TestHelpers
         Return main
     End Function
 
-    Sub Pump()
-        For i As Integer = 1 To 5
+    Sub Pump(Optional ByVal times As Integer = 5)
+        For i As Integer = 1 To times
             Application.DoEvents()
             Threading.Thread.Sleep(20)
         Next
@@ -90,6 +91,7 @@ Friend Class DialogAnswers
     Private ReadOnly answers As New Queue(Of Object)
     Private ReadOnly pending As New HashSet(Of Form)
     Friend ReadOnly Captions As New List(Of String)
+    Friend ReadOnly Messages As New List(Of String)
 
     Sub New(ByVal ParamArray answers() As Object)
         For Each a As Object In answers
@@ -103,6 +105,8 @@ Friend Class DialogAnswers
         If f Is Nothing OrElse pending.Contains(f) Then Exit Sub
         pending.Add(f)
         Captions.Add(f.Text)
+        Dim text As Reflection.FieldInfo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        If text IsNot Nothing Then Messages.Add(CStr(text.GetValue(f)))
         Dim answer As Object = If(answers.Count > 0, answers.Dequeue(), DialogResult.OK)
         ' Answered after this tick, so that a window the answer opens is answered too.
         f.BeginInvoke(New Action(Sub() GiveAnswer(f, answer)))

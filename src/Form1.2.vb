@@ -240,7 +240,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Binds the transactions, their allocations and the payments to the current account. Under Mono a binding source that
     ''' follows a relation has no sortable list while the account table is empty, so this waits for
-    ''' the first account to bind them, with the grids let go of their lists meanwhile; and Mono's
+    ''' the first account to bind them anew, with the grids let go of their lists meanwhile; and Mono's
     ''' account box loses the current account when the table is filled, so it is shown again.
     ''' </summary>
     Friend Sub BindAccountLists()
@@ -250,6 +250,9 @@ Partial Public Class Form1
         TransactionsDataGridView.DataSource = Nothing
         Budget_transDataGridView.DataSource = Nothing
         SorderDataGridView.DataSource = Nothing
+        TransactionsBindingSource.DataMember = ""
+        Budget_transBindingSource.DataMember = ""
+        SorderBindingSource.DataMember = ""
         Me.TransactionsBindingSource.DataSource = Me.AccountBindingSource
         Me.TransactionsBindingSource.DataMember = "accounttransactions"
         Me.TransactionsBindingSource.Sort = "account, date DESC, seq DESC"

@@ -483,6 +483,7 @@ Public Class import
                 Dim rowPosition As Integer = 0
                 ' Any error while selecting the default account is ignored, because the import has
                 ' already been saved.
+                Form1.BindAccountLists()
                 rowPosition = Form1.AccountBindingSource.Find("default", "true")
                 Form1.AccountBindingSource.Position = rowPosition
             Catch

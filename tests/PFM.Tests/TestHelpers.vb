@@ -114,12 +114,28 @@ Friend Class DialogAnswers
 
     Private Sub GiveAnswer(ByVal f As Form, ByVal answer As Object)
         If TypeOf answer Is String Then
-            TestHelpers.Find(Of TextBox)(f).Text = CStr(answer)
-            TestHelpers.Find(Of Button)(f).PerformClick()
+            ' A file dialog takes the name in its editable combo box, any other window in its first text box.
+            Dim combos As New List(Of ComboBox)
+            Collect(f, combos)
+            Dim entry As Control = combos.FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+            If entry Is Nothing Then entry = TestHelpers.Find(Of TextBox)(f)
+            entry.Text = CStr(answer)
+            Dim buttons As New List(Of Button)
+            Collect(f, buttons)
+            Dim ok As Button = buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Open" OrElse b.Text.Replace("&", "") = "OK")
+            Dim press As Button = If(ok, buttons(0))
+            press.PerformClick()
         Else
             f.DialogResult = CType(answer, DialogResult)
         End If
         pending.Remove(f)
+    End Sub
+
+    Private Shared Sub Collect(Of T As Control)(ByVal parent As Control, ByVal found As List(Of T))
+        For Each c As Control In parent.Controls
+            If TypeOf c Is T Then found.Add(CType(c, T))
+            Collect(c, found)
+        Next
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

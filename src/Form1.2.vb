@@ -273,6 +273,18 @@ Partial Public Class Form1
     ''' another transaction becomes current; so the allocation grid offers its new row only while
     ''' it has the focus.
     ''' </summary>
+    ''' <summary>
+    ''' Mono's binding sources drop their sort when another account becomes current and they take
+    ''' its list, so the sort is put back on that list.
+    ''' </summary>
+    Private Sub AccountLists_ListChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles TransactionsBindingSource.ListChanged, SorderBindingSource.ListChanged
+        Dim source As BindingSource = CType(sender, BindingSource)
+        Dim view As DataView = TryCast(source.List, DataView)
+        If e.ListChangedType = System.ComponentModel.ListChangedType.Reset AndAlso view IsNot Nothing AndAlso view.Sort = "" AndAlso source.Sort <> "" Then
+            view.Sort = source.Sort
+        End If
+    End Sub
+
     Private Sub Budget_transDataGridView_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Budget_transDataGridView.Enter
         Budget_transDataGridView.AllowUserToAddRows = True
     End Sub

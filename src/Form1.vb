@@ -55,5 +55,17 @@ Partial Public Class Form1
     <System.Diagnostics.DebuggerNonUserCode()> _
     Public Sub New()
         InitializeComponent()
+        AddHandler DefaultCheckBox.DataBindings("CheckState").Format, AddressOf CheckStateFormat
+        AddHandler interestcheckbox.DataBindings("CheckState").Format, AddressOf CheckStateFormat
+    End Sub
+
+    ''' <summary>
+    ''' Mono's binding does not turn the account's Boolean into a check box's CheckState, so it is
+    ''' done here.
+    ''' </summary>
+    Private Sub CheckStateFormat(ByVal sender As Object, ByVal e As ConvertEventArgs)
+        If e.DesiredType Is GetType(CheckState) AndAlso Not TypeOf e.Value Is CheckState Then
+            e.Value = If(IsDBNull(e.Value) OrElse e.Value Is Nothing OrElse Not CBool(e.Value), CheckState.Unchecked, CheckState.Checked)
+        End If
     End Sub
 End Class

@@ -1,0 +1,140 @@
+''' <summary>Accounts, transactions, allocations and budgets, run from the main window.</summary>
+Public Class AccountAndTransactionTests
+
+    Private Const Banks As String = "INSERT INTO account (seq, bankname, [default], interestonoff, interestpercent) VALUES (1, 'Bank A', 1, 0, 0), (2, 'Bank Z', 0, 0, 0);"
+    Private Const Transactions As String = "INSERT INTO transactions VALUES (1, 1000, 0, '2026-12-01 00:00:00', 1, 'Salary', 'Bank A', 1000), (2, 0, 30, '2026-12-02 00:00:00', 0, 'Lunch', 'Bank A', 970), (3, 0, 20, '2026-12-03 00:00:00', 0, 'Fuel', 'Bank A', 950);"
+    Private Const Budgets As String = "INSERT INTO budget VALUES (1, 'Food', 100, 1); INSERT INTO budget_trans VALUES (1, 2, 'Food', 30);"
+
+    Private Shared Sub SelectOnly(ByVal main As PFM.Form1, ByVal seq As Long)
+        Dim row As DataGridViewRow = main.TransactionsDataGridView.Rows.Cast(Of DataGridViewRow)().First(Function(r) CLng(r.Cells("Seq").Value) = seq)
+        main.TransactionsDataGridView.CurrentCell = row.Cells("Description")
+        main.TransactionsDataGridView.ClearSelection()
+        row.Selected = True
+    End Sub
+
+    <Fact>
+    Sub NewAccountRefusesBadNamesAndDuplicatesThenSavesTheNewOne()
+        FreshDatabase(Banks)
+        Dim main As PFM.Form1 = StartForm1()
+        Using answers As New DialogAnswers("Bad/Name", DialogResult.OK, "Bank A", DialogResult.OK, "Bank B")
+            main.ToolStripButton4.PerformClick()
+            Assert.Equal("Invalid account name...", answers.Captions(1))
+            Assert.Equal("Invalid Account Name", answers.Captions(3))
+        End Using
+        Assert.Equal("Bank B", main.ComboBox1.Text)
+        Assert.Equal(1L, QueryScalar("SELECT count(*) FROM account WHERE bankname = 'Bank B'"))
+    End Sub
+
+    <Fact>
+    Sub DeleteAccountTakesItsTransactionsAllocationsAndPayments()
+        FreshDatabase(Banks, Transactions, Budgets, "INSERT INTO sorder (soindex, sodescription, soamountcredit, soamountdebit, sofrequency, socurrent, soaccount) VALUES (1, 'Rent', 0, 5, 'Monthly', 1, 'Bank A');")
+        Dim main As PFM.Form1 = StartForm1()
+        Using answers As New DialogAnswers(DialogResult.Yes)
+            main.ToolStripButton5.PerformClick()
+        End Using
+        Assert.Equal(0L, QueryScalar("SELECT count(*) FROM account WHERE bankname = 'Bank A'"))
+        Assert.Equal(0L, QueryScalar("SELECT count(*) FROM transactions"))
+        Assert.Equal(0L, QueryScalar("SELECT count(*) FROM budget_trans"))
+        Assert.Equal(0L, QueryScalar("SELECT count(*) FROM sorder"))
+        Assert.Equal(1L, QueryScalar("SELECT count(*) FROM account"))
+    End Sub
+
+    <Fact>
+    Sub InterestIsAMonthOfThePercentOnTheBalance()
+        FreshDatabase(Banks, Transactions)
+        Dim main As PFM.Form1 = StartForm1()
+        main.interestcheckbox.Checked = True
+        main.InterestpercentTextBox.Text = "12"
+        Assert.Equal("£9.50", main.TextBox6.Text)
+    End Sub
+
+    <Fact>
+    Sub AddedTransactionGetsItsBalanceAndIsSaved()
+        FreshDatabase(Banks, Transactions)
+        Dim main As PFM.Form1 = StartForm1()
+        main.ToolStripButton1.PerformClick()
+        Dim added As DataRow = main.Money_dataDataSet.transactions.FindByseq(4)
+        added("debit") = 50D
+        added("description") = "Shoes"
+        PFM.Module1.dobal("test")
+        Using answers As New DialogAnswers(DialogResult.OK)
+            main.SaveAllToolStripMenuItem.PerformClick()
+        End Using
+        Assert.Equal(900D, Convert.ToDecimal(QueryScalar("SELECT balance FROM transactions WHERE seq = 4")))
+    End Sub
+
+    <Fact>
+    Sub DeletedTransactionTakesItsAllocationAndUndeleteBringsBothBack()
+        FreshDatabase(Banks, Transactions, Budgets)
+        Dim main As PFM.Form1 = StartForm1()
+        SelectOnly(main, 2)
+        Using answers As New DialogAnswers(DialogResult.Yes)
+            main.DeleteTransactionToolStripMenuItem.PerformClick()
+        End Using
+        Assert.Null(main.Money_dataDataSet.transactions.FindByseq(2))
+        Assert.Equal(0, main.Money_dataDataSet.budget_trans.Select().Length)
+        Assert.Equal(980D, CDec(main.Money_dataDataSet.transactions.FindByseq(3)("balance")))
+        main.UndeleteTransactionsToolStripMenuItem1.PerformClick()
+        Pump()
+        Forms.undotransactions.ToolStripButton1.PerformClick()
+        Assert.NotNull(main.Money_dataDataSet.transactions.FindByseq(2))
+        Assert.Equal(1, main.Money_dataDataSet.budget_trans.Select().Length)
+        Assert.Equal(950D, CDec(main.Money_dataDataSet.transactions.FindByseq(3)("balance")))
+    End Sub
+
+    <Fact>
+    Sub FindWrapsRoundToADescriptionAndRefusesNothing()
+        FreshDatabase(Banks, Transactions)
+        Dim main As PFM.Form1 = StartForm1()
+        SelectOnly(main, 2)
+        main.TextBox4.Text = "sal"
+        main.Button1.PerformClick()
+        Assert.Equal(1L, CLng(main.TransactionsDataGridView("Seq", main.TransactionsDataGridView.CurrentCell.RowIndex).Value))
+        main.TextBox4.Text = "£30.00"
+        main.Button1.PerformClick()
+        Assert.Equal("Debit", main.TransactionsDataGridView.CurrentCell.OwningColumn.Name)
+        main.TextBox4.Text = ""
+        Using answers As New DialogAnswers()
+            main.Button1.PerformClick()
+            Assert.Equal({"No search text entered..."}, answers.Captions)
+        End Using
+    End Sub
+
+    <Fact>
+    Sub MoveTransactionToAnotherAccountWithItsAllocationAndSuffix()
+        FreshDatabase(Banks, Transactions, Budgets)
+        Settings.movecopysufix = True
+        Dim main As PFM.Form1 = StartForm1()
+        SelectOnly(main, 2)
+        main.CopyMoveTransactionToolStripMenuItem1.PerformClick()
+        Pump()
+        Dim move As PFM.movecopy = Forms.movecopy
+        move.ComboBox1.Text = "Bank Z"
+        move.RadioButton1.Checked = True
+        move.Button2.PerformClick()
+        Assert.Null(main.Money_dataDataSet.transactions.FindByseq(2))
+        Dim moved As DataRow = main.Money_dataDataSet.transactions.FindByseq(4)
+        Assert.Equal("Bank Z", moved("account"))
+        Assert.Equal("Lunch (moved from Bank A)", moved("description"))
+        Assert.Equal(30D, CDec(moved("debit")))
+        Assert.Equal("Food", main.Money_dataDataSet.budget_trans.Select("link_trans_seq = 4")(0)("budget_desc"))
+    End Sub
+
+    <Fact>
+    Sub NewBudgetRefusesBadNamesAndABudgetInUseIsNotDeleted()
+        FreshDatabase(Banks, Transactions, Budgets)
+        Dim main As PFM.Form1 = StartForm1()
+        Using answers As New DialogAnswers("Bad.Name", DialogResult.OK, "Food", DialogResult.OK, "Travel")
+            main.ToolStripButton19.PerformClick()
+            Assert.Equal("Invalid budget name...", answers.Captions(1))
+            Assert.Equal("Invalid Budget Name", answers.Captions(3))
+        End Using
+        Assert.Equal(1, main.Money_dataDataSet.budget.Select("description = 'Travel'").Length)
+        main.BudgetDataGridView.CurrentCell = main.BudgetDataGridView.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("budgetdescription").Value) = "Food").Cells("budgetdescription")
+        Using answers As New DialogAnswers(DialogResult.OK)
+            main.ToolStripButton18.PerformClick()
+            Assert.Equal({"Unable to delete budget"}, answers.Captions)
+        End Using
+        Assert.Equal(1, main.Money_dataDataSet.budget.Select("description = 'Food'").Length)
+    End Sub
+End Class

@@ -57,15 +57,19 @@ Partial Public Class Form1
         InitializeComponent()
         AddHandler DefaultCheckBox.DataBindings("CheckState").Format, AddressOf CheckStateFormat
         AddHandler interestcheckbox.DataBindings("CheckState").Format, AddressOf CheckStateFormat
+        AddHandler DefaultCheckBox.DataBindings("CheckState").Parse, AddressOf CheckStateFormat
+        AddHandler interestcheckbox.DataBindings("CheckState").Parse, AddressOf CheckStateFormat
     End Sub
 
     ''' <summary>
-    ''' Mono's binding does not turn the account's Boolean into a check box's CheckState, so it is
-    ''' done here.
+    ''' Mono's binding does not turn the account's Boolean into a check box's CheckState, nor back,
+    ''' so it is done here.
     ''' </summary>
     Private Sub CheckStateFormat(ByVal sender As Object, ByVal e As ConvertEventArgs)
         If e.DesiredType Is GetType(CheckState) AndAlso Not TypeOf e.Value Is CheckState Then
             e.Value = If(IsDBNull(e.Value) OrElse e.Value Is Nothing OrElse Not CBool(e.Value), CheckState.Unchecked, CheckState.Checked)
+        ElseIf e.DesiredType Is GetType(Boolean) AndAlso TypeOf e.Value Is CheckState Then
+            e.Value = (CType(e.Value, CheckState) = CheckState.Checked)
         End If
     End Sub
 End Class

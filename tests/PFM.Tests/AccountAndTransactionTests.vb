@@ -137,4 +137,18 @@ Public Class AccountAndTransactionTests
         End Using
         Assert.Equal(1, main.Money_dataDataSet.budget.Select("description = 'Food'").Length)
     End Sub
+    <Fact>
+    Sub BudgetForecasterAnnualisesAndInflatesTheAllocations()
+        FreshDatabase(Banks, "INSERT INTO transactions VALUES (1, 0, 50, '2026-01-01 00:00:00', 0, 'Shop', 'Bank A', -50), (2, 0, 50, '2026-07-02 00:00:00', 0, 'Shop', 'Bank A', -100);",
+                      "INSERT INTO budget VALUES (1, 'Food', 100, 1); INSERT INTO budget_trans VALUES (1, 1, 'Food', 50), (2, 2, 'Food', 50);")
+        Dim main As PFM.Form1 = StartForm1()
+        Using answers As New DialogAnswers("5")
+            main.ToolStripButton12.PerformClick()
+        End Using
+        Dim grid As DataGridView = main.BudgetDataGridView
+        Assert.Equal(100D, CDec(grid.Item(3, 0).Value))
+        Assert.Equal(100D / 182 * 365, CDec(grid.Item(4, 0).Value))
+        Assert.Equal(Math.Round(100D / 182 * 365 * 1.05D, 2), Math.Round(CDec(grid.Item(5, 0).Value), 2))
+        Assert.False(main.ToolStripButton19.Enabled)
+    End Sub
 End Class

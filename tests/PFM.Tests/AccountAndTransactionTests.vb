@@ -151,4 +151,38 @@ Public Class AccountAndTransactionTests
         Assert.Equal(Math.Round(100D / 182 * 365 * 1.05D, 2), Math.Round(CDec(grid.Item(5, 0).Value), 2))
         Assert.False(main.ToolStripButton19.Enabled)
     End Sub
+    <Fact>
+    Sub DefaultAccountIsTheOnlyOneTickedAndGoToDefaultFindsIt()
+        FreshDatabase(Banks)
+        Dim main As PFM.Form1 = StartForm1()
+        main.AccountBindingSource.Position = main.AccountBindingSource.Find("bankname", "Bank Z")
+        main.DefaultCheckBox.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main.DefaultCheckBox, {EventArgs.Empty})
+        main.DefaultCheckBox.DataBindings("CheckState").WriteValue()
+        Assert.Equal({"Bank Z"}, main.Money_dataDataSet.account.Select("default = true").Select(Function(r) CStr(r("bankname"))))
+        main.AccountBindingSource.Position = main.AccountBindingSource.Find("bankname", "Bank A")
+        main.ToolStripButton6.PerformClick()
+        Assert.Equal("Bank Z", main.ComboBox1.Text)
+    End Sub
+
+    <Fact>
+    Sub GoToADateAndToTheFirstCheckedTransaction()
+        FreshDatabase(Banks, Transactions)
+        Dim main As PFM.Form1 = StartForm1()
+        main.DateTimePicker1.Value = New Date(2026, 12, 2, 12, 0, 0)
+        Assert.Equal(2L, CLng(main.TransactionsDataGridView("Seq", main.TransactionsDataGridView.CurrentCell.RowIndex).Value))
+        main.PictureBox1.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main.PictureBox1, {EventArgs.Empty})
+        Assert.Equal(1L, CLng(CType(main.TransactionsBindingSource.Current, DataRowView)("seq")))
+    End Sub
+
+    <Fact>
+    Sub SelectNoneAndAllBudgetsForReports()
+        FreshDatabase(Banks, "INSERT INTO budget VALUES (1, 'Food', 100, 1), (2, 'Fuel', 50, 0);")
+        Dim main As PFM.Form1 = StartForm1()
+        main.ToolStripButton10.PerformClick()
+        main.BudgetBindingSource.EndEdit()
+        Assert.Equal(0, main.Money_dataDataSet.budget.Select("yesno = true").Length)
+        main.ToolStripButton11.PerformClick()
+        main.BudgetBindingSource.EndEdit()
+        Assert.Equal(2, main.Money_dataDataSet.budget.Select("yesno = true").Length)
+    End Sub
 End Class

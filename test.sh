@@ -5,7 +5,7 @@ cd "$(dirname "$0")"
 export LANG=en_GB.UTF-8 MONO_IOMAP=all
 dotnet build tests/PFM.Tests/PFM.Tests.vbproj -nologo -v q || exit 1
 cd tests/PFM.Tests/bin/Debug/net48
-xvfb-run -a -s "-screen 0 1280x1024x24" mono xunit.console.exe PFM.Tests.dll -noappdomain -parallel none | tee /tmp/pfm-tests.log
+timeout 1200 xvfb-run -a -s "-screen 0 1280x1024x24" mono xunit.console.exe PFM.Tests.dll -noappdomain -parallel none | tee /tmp/pfm-tests.log
 totals=$(grep -oE "Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+, Skipped: [0-9]+" /tmp/pfm-tests.log | tail -1)
 if [ -z "$totals" ]; then echo "0 passed, 1 failed"; exit 1; fi
 read -r total errors failed skipped <<<"$(echo "$totals" | grep -oE "[0-9]+" | tr '\n' ' ')"

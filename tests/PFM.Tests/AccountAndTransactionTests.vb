@@ -185,4 +185,20 @@ Public Class AccountAndTransactionTests
         main.BudgetBindingSource.EndEdit()
         Assert.Equal(2, main.Money_dataDataSet.budget.Select("yesno = true").Length)
     End Sub
+    <Fact>
+    Sub ClosingTheWindowSavesAndARowWithCreditAndDebitStopsIt()
+        FreshDatabase(Banks, Transactions)
+        Dim main As PFM.Form1 = StartForm1()
+        SelectOnly(main, 2)
+        main.Money_dataDataSet.transactions.FindByseq(2)("credit") = 5D
+        Using answers As New DialogAnswers()
+            main.Close()
+            Assert.Equal({"Exit and Save Cancelled."}, answers.Captions)
+        End Using
+        Assert.True(main.Visible)
+        main.Money_dataDataSet.transactions.FindByseq(2)("credit") = 0D
+        main.Money_dataDataSet.transactions.FindByseq(2)("description") = "Dinner"
+        main.Close()
+        Assert.Equal("Dinner", QueryScalar("SELECT description FROM transactions WHERE seq = 2"))
+    End Sub
 End Class

@@ -429,7 +429,7 @@ Partial Public Class Form1
             Exit Sub
         End If
         If TransactionsDataGridView.Columns.Item(e.ColumnIndex).Name = "Credit" Then
-            If Not IsDBNull(e.FormattedValue) And Not e.FormattedValue = "" And Decimal.TryParse(e.FormattedValue.ToString(), newDecimal) Then
+            If Not IsDBNull(e.FormattedValue) And Not e.FormattedValue.ToString() = "" And Decimal.TryParse(e.FormattedValue.ToString(), newDecimal) Then
                 If e.FormattedValue < 0 Then
                     MessageBox.Show("Transaction Credit cannnot be negative!", "Transaction Credit cell validation error...", MessageBoxButtons.OK)
                     e.Cancel = True
@@ -438,7 +438,7 @@ Partial Public Class Form1
         End If
 
         If TransactionsDataGridView.Columns.Item(e.ColumnIndex).Name = "Debit" Then
-            If Not IsDBNull(e.FormattedValue) And Not e.FormattedValue = "" And Decimal.TryParse(e.FormattedValue.ToString(), newDecimal) Then
+            If Not IsDBNull(e.FormattedValue) And Not e.FormattedValue.ToString() = "" And Decimal.TryParse(e.FormattedValue.ToString(), newDecimal) Then
                 If e.FormattedValue < 0 Then
                     MessageBox.Show("Transaction Debit cannnot be negative!" & vbCrLf & vbCrLf & "Values entered in Debit fields are treated as negatives automatically.", "Transaction Debit cell validation error...", MessageBoxButtons.OK)
                     e.Cancel = True
@@ -447,7 +447,7 @@ Partial Public Class Form1
         End If
 
         If TransactionsDataGridView.Columns.Item(e.ColumnIndex).Name = "Description" Then
-            If Not IsDBNull(e.FormattedValue) And Not e.FormattedValue = "" Then
+            If Not IsDBNull(e.FormattedValue) And Not e.FormattedValue.ToString() = "" Then
                 If CStr(e.FormattedValue).Length > 75 Then
                     TransactionsDataGridView.Rows(e.RowIndex).Cells(e.ColumnIndex).ErrorText = "The transaction description is too long."
                 Else

@@ -107,7 +107,7 @@ Partial Public Class Form1
         If SorderDataGridView.Columns(e.ColumnIndex).Name = "PaymentCredit" Then  'credit value entered -> A monetary credit to the account
             ' Only entries that parse as whole numbers reach the negative check. Entries with
             ' decimals pass through here unchanged.
-            If (Not IsDBNull(e.FormattedValue)) And (Not e.FormattedValue = "") And Integer.TryParse(e.FormattedValue.ToString(), Nothing) Then
+            If (Not IsDBNull(e.FormattedValue)) And (Not e.FormattedValue.ToString() = "") And Integer.TryParse(e.FormattedValue.ToString(), Nothing) Then
                 If e.FormattedValue < 0 Then
                     MessageBox.Show("Payment Credit cannnot be negative!", "Payment Credit cell validation error...", MessageBoxButtons.OK)
                     e.Cancel = True
@@ -117,7 +117,7 @@ Partial Public Class Form1
         End If
 
         If SorderDataGridView.Columns(e.ColumnIndex).Name = "PaymentDebit" Then  'debit value entered -> A monetary debit from the account
-            If (Not IsDBNull(e.FormattedValue)) And (Not e.FormattedValue = "") And Integer.TryParse(e.FormattedValue.ToString(), Nothing) Then
+            If (Not IsDBNull(e.FormattedValue)) And (Not e.FormattedValue.ToString() = "") And Integer.TryParse(e.FormattedValue.ToString(), Nothing) Then
                 If e.FormattedValue < 0 Then
                     MessageBox.Show("Payment Debit cannnot be negative!" & vbCrLf & vbCrLf & _
                                     "Values entered in Debit fields are treated as negatives automatically.", "Payment Debit cell validation error...", MessageBoxButtons.OK)
@@ -128,7 +128,7 @@ Partial Public Class Form1
         End If
 
         If SorderDataGridView.Columns(e.ColumnIndex).Name = "PaymentDescription" Then 'check description exists
-            If (Not IsDBNull(e.FormattedValue)) And (Not e.FormattedValue = "") Then
+            If (Not IsDBNull(e.FormattedValue)) And (Not e.FormattedValue.ToString() = "") Then
                 ' An over-long description only sets the error text. The edit is not cancelled, so
                 ' the value is still committed.
                 If CStr(e.FormattedValue).Length > 50 Then
@@ -141,7 +141,7 @@ Partial Public Class Form1
         End If
 
         If SorderDataGridView.Columns(e.ColumnIndex).Name = "bondacc" Then 'only one combo box field so 
-            If (Not IsDBNull(e.FormattedValue)) And (Not e.FormattedValue = "") Then
+            If (Not IsDBNull(e.FormattedValue)) And (Not e.FormattedValue.ToString() = "") Then
                 Dim MyView As DataView
                 MyView = New DataView(Money_dataDataSet.account)
                 MyView.Sort = "bankname"
@@ -183,7 +183,7 @@ Partial Public Class Form1
         ' Separate from the block above: once a linked account is chosen, the current row must
         ' hold a non-zero debit or credit. It reads the row of CurrentCell, not e.RowIndex.
         If SorderDataGridView.Columns(e.ColumnIndex).Name = "bondacc" Then 'only one combo box field so 
-            If (Not IsDBNull(e.FormattedValue)) And (Not e.FormattedValue = "") Then
+            If (Not IsDBNull(e.FormattedValue)) And (Not e.FormattedValue.ToString() = "") Then
                 If SorderDataGridView.Item("PaymentDebit", SorderDataGridView.CurrentCell.RowIndex).Value = 0 Then
                     If SorderDataGridView.Item("PaymentCredit", SorderDataGridView.CurrentCell.RowIndex).Value = 0 Then
                         MessageBox.Show("You must have a value in either the payment DEBIT or CREDIT fields if using the linked interest account feature!" & vbCrLf & vbCrLf & _

@@ -201,4 +201,20 @@ Public Class AccountAndTransactionTests
         main.Close()
         Assert.Equal("Dinner", QueryScalar("SELECT description FROM transactions WHERE seq = 2"))
     End Sub
+    <Fact>
+    Sub NegativeCreditIsRefusedByTheGrid()
+        FreshDatabase(Banks, Transactions)
+        Dim main As PFM.Form1 = StartForm1()
+        Dim grid As DataGridView = main.TransactionsDataGridView
+        Dim row As DataGridViewRow = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CLng(r.Cells("Seq").Value) = 2)
+        grid.CurrentCell = row.Cells("Credit")
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = "-5"
+        Using answers As New DialogAnswers()
+            grid.CurrentCell = row.Cells("Description")
+            Assert.Equal({"Transaction Credit cell validation error..."}, answers.Captions)
+        End Using
+        Assert.Equal("Credit", grid.CurrentCell.OwningColumn.Name)
+        Assert.Equal(0D, CDec(main.Money_dataDataSet.transactions.FindByseq(2)("credit")))
+    End Sub
 End Class

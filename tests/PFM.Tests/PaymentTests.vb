@@ -128,4 +128,23 @@ Public Class PaymentTests
         Assert.True(PFM.Module1.Cancel_PeriodEnd)
         Assert.Equal(4, main.Money_dataDataSet.transactions.Select().Length)
     End Sub
+    <Fact>
+    Sub NegativePaymentAmountIsRefusedAndALongDescriptionMarked()
+        FreshDatabase(Banks, Payment(1, "Rent", "Monthly", "2026-01-15", "2027-01-15"))
+        Dim main As PFM.Form1 = StartForm1()
+        Dim grid As DataGridView = main.SorderDataGridView
+        grid.CurrentCell = grid.Rows(0).Cells("PaymentDebit")
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = "-5"
+        Using answers As New DialogAnswers()
+            grid.CurrentCell = grid.Rows(0).Cells("PaymentDescription")
+            Assert.Equal({"Payment Debit cell validation error..."}, answers.Captions)
+        End Using
+        grid.EditingControl.Text = "10"
+        grid.CurrentCell = grid.Rows(0).Cells("PaymentDescription")
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = New String("x"c, 51)
+        grid.CurrentCell = grid.Rows(0).Cells("PaymentDebit")
+        Assert.Equal("The payment description is too long.", grid.Rows(0).Cells("PaymentDescription").ErrorText)
+    End Sub
 End Class

@@ -238,10 +238,11 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Binds the transactions, their allocations and the payments to the current account. Under Mono a binding source that
-    ''' follows a relation has no sortable list while the account table is empty, so this waits for
-    ''' the first account to bind them anew, with the grids let go of their lists meanwhile; and Mono's
-    ''' account box loses the current account when the table is filled, so it is shown again.
+    ''' Binds the transactions, their allocations and the payments to the current account. Under
+    ''' Mono a binding source that follows a relation has no sortable list while the account table
+    ''' is empty, so this waits for the first account to bind them anew, with the grids let go of
+    ''' their lists meanwhile; and Mono's account box loses the current account when the table is
+    ''' filled, so it is shown again.
     ''' </summary>
     Friend Sub BindAccountLists()
         If AccountBindingSource.Count = 0 Then Exit Sub
@@ -269,11 +270,6 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Mono's grid fails when the list under its new row changes, as the allocations do whenever
-    ''' another transaction becomes current; so the allocation grid offers its new row only while
-    ''' it has the focus.
-    ''' </summary>
-    ''' <summary>
     ''' Mono's binding sources drop their sort when another account becomes current and they take
     ''' its list, so the sort is put back on that list.
     ''' </summary>
@@ -285,6 +281,11 @@ Partial Public Class Form1
         End If
     End Sub
 
+    ''' <summary>
+    ''' Mono's grid fails when the list under its new row changes, as the allocations do whenever
+    ''' another transaction becomes current; so the allocation grid offers its new row only while
+    ''' it has the focus.
+    ''' </summary>
     Private Sub Budget_transDataGridView_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Budget_transDataGridView.Enter
         Budget_transDataGridView.AllowUserToAddRows = True
     End Sub

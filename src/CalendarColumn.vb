@@ -28,7 +28,8 @@ Partial Public Class Form1
         Inherits DataGridViewTextBoxCell
 
         Public Overrides Sub InitializeEditingControl(ByVal rowIndex As Integer, ByVal initialFormattedValue As Object, ByVal dataGridViewCellStyle As DataGridViewCellStyle)
-            MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
+            ' MyBase is not called: Mono's text box cell puts its own text box in as the grid's
+            ' editing control, over the date picker the grid has made from EditType.
             Dim ctl As CalendarEditingControl = CType(DataGridView.EditingControl, CalendarEditingControl)
             ctl.Format = DateTimePickerFormat.Custom
             ctl.CustomFormat = If(dataGridViewCellStyle.Format = "", "dd/MM/yyyy", dataGridViewCellStyle.Format)

@@ -13,7 +13,7 @@ Partial Class Form1
     Friend WithEvents BindingNavigatorMoveLastItem As System.Windows.Forms.ToolStripButton
     Friend WithEvents BindingNavigatorSeparator2 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
-    Friend WithEvents TransactionsDataGridView As System.Windows.Forms.DataGridView
+    Friend WithEvents TransactionsDataGridView As RowValidatingDataGridView
     Friend WithEvents AccountBindingSource As System.Windows.Forms.BindingSource
     Friend WithEvents AccountTableAdapter As PFM.money_dataDataSetTableAdapters.accountTableAdapter
     Friend WithEvents AccountnumberTextBox As System.Windows.Forms.TextBox

@@ -466,6 +466,15 @@ A:
         End If
     End Sub
 
+    ''' <summary>
+    ''' Mono's binding sources take the next account's transactions only after this event, and read
+    ''' the current transaction at the old position on the way; one beyond the next account's
+    ''' transactions throws. So the first transaction is made current first.
+    ''' </summary>
+    Private Sub AccountBindingSource_CurrentChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AccountBindingSource.CurrentChanged
+        If TransactionsBindingSource.Count > 0 Then TransactionsBindingSource.Position = 0
+    End Sub
+
     Private Sub MenuStrip1_MenuActivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuStrip1.MenuActivate
         EndEdit()
     End Sub

@@ -54,7 +54,7 @@ Partial Class Form1
         Me.ContextMenuStrip2 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.DeleteAllocationToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.Budget_transBindingSource = New System.Windows.Forms.BindingSource(Me.components)
-        Me.TransactionsDataGridView = New System.Windows.Forms.DataGridView()
+        Me.TransactionsDataGridView = New RowValidatingDataGridView()
         Me.Seq = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.MyDate = New Form1.CalendarColumn()
         Me.Credit = New System.Windows.Forms.DataGridViewTextBoxColumn()

@@ -59,6 +59,9 @@ Partial Public Class Form1
         AddHandler interestcheckbox.DataBindings("CheckState").Format, AddressOf CheckStateFormat
         AddHandler DefaultCheckBox.DataBindings("CheckState").Parse, AddressOf CheckStateFormat
         AddHandler interestcheckbox.DataBindings("CheckState").Parse, AddressOf CheckStateFormat
+        ' Mono sizes "N Accounts" wider than the designer's 74 pixels, and the account strip's
+        ' overflow button then takes the room of Goto Default Account.
+        BindingNavigator1.CanOverflow = False
     End Sub
 
     ''' <summary>

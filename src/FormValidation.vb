@@ -32,3 +32,33 @@ Partial Public Class prefs
         Return True
     End Function
 End Class
+
+''' <summary>
+''' Mono's DataGridView never raises RowValidating or RowValidated. This grid raises them when its
+''' current cell is moved to another row, before the move, as Windows does when a row is left; a
+''' cancelled RowValidating keeps the current cell on its row.
+''' </summary>
+Public Class RowValidatingDataGridView
+    Inherits DataGridView
+
+    Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
+        Dim leaving As DataGridViewCell = CurrentCell
+        If rowIndex >= 0 AndAlso leaving IsNot Nothing AndAlso leaving.RowIndex >= 0 AndAlso leaving.RowIndex < Rows.Count AndAlso leaving.RowIndex <> rowIndex Then
+            If IsCurrentCellInEditMode AndAlso Not EndEdit() Then Return False
+            Dim e As New DataGridViewCellCancelEventArgs(leaving.ColumnIndex, leaving.RowIndex)
+            OnRowValidating(e)
+            If e.Cancel Then Return False
+            OnRowValidated(New DataGridViewCellEventArgs(leaving.ColumnIndex, leaving.RowIndex))
+        End If
+        Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+    End Function
+
+    ''' <summary>
+    ''' Mono raises CellValidated before it writes the edited value to the cell, so the handlers
+    ''' would read the old value; it is written first here.
+    ''' </summary>
+    Protected Overrides Sub OnCellValidated(ByVal e As DataGridViewCellEventArgs)
+        If IsCurrentCellInEditMode Then CurrentCell.Value = CurrentCell.ParseFormattedValue(CurrentCell.EditedFormattedValue, CurrentCell.InheritedStyle, Nothing, Nothing)
+        MyBase.OnCellValidated(e)
+    End Sub
+End Class

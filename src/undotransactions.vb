@@ -33,6 +33,9 @@ Public Class undotransactions
         End With
 
         With Me.DataGridView1
+            ' Mono reads a column's DataPropertyName only when the grid is bound, so it is set before;
+            ' the grid then makes no column of its own for the description.
+            .Columns("trans_description").DataPropertyName = "description"
             'Bind data
             .DataSource = dvTrans
             .RowHeadersWidth = 25
@@ -59,8 +62,6 @@ Public Class undotransactions
             .Columns("balance").Visible = False
             .AutoResizeColumns(DataGridViewAutoSizeColumnsMode.AllCells)
 
-            .Columns("description").Visible = False
-            .Columns("trans_description").DataPropertyName = "description"
             .Columns("account").HeaderText = "Account"
             .Columns("date").HeaderText = "Date"
             .Columns("credit").HeaderText = "Credit"

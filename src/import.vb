@@ -69,7 +69,7 @@ Public Class import
         p.FileName = "money_data2.db3"
 
         p.Multiselect = False
-        p.ShowDialog()
+        If p.ShowDialog() <> DialogResult.OK Then p.FileName = ""
 
         If p.FileName = "" Then
         Else

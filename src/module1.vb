@@ -559,6 +559,7 @@ skipbud:
             SelectionFormula = ""
             For j = 0 To AccountNames.GetUpperBound(0)
                 If Not AccountNames(j) = Nothing Then '
+                    Datetitle = Datetitle & AccountNames(j) & ", "
                     SelectionFormula = SelectionFormula & "{transactions.account}='" & AccountNames(j) & "'"
                     SelectionFormula = SelectionFormula & " AND {transactions.date}<=#" & EndDate.ToString("yyyy,MM,dd") & "#"
                     SelectionFormula = SelectionFormula & " AND {transactions.date}>=#" & BeginDate.ToString("yyyy,MM,dd") & "#"

@@ -19,8 +19,10 @@ Public Class prefs
             strPassword = Form1.PasswordBindingSource(0).item("password").ToString
         End If
 
-        PasswordONCheckBox.DataBindings.Add("checked", Form1.PasswordBindingSource, "passwordON")
-        TextBox1.DataBindings.Add("text", Form1.PasswordBindingSource, "password")
+        ' The row takes the tick and the password only when Set accepts them (Button1_Click), so
+        ' an entry that Set refuses is not saved with the rest at close.
+        PasswordONCheckBox.DataBindings.Add("checked", Form1.PasswordBindingSource, "passwordON", False, DataSourceUpdateMode.Never)
+        TextBox1.DataBindings.Add("text", Form1.PasswordBindingSource, "password", False, DataSourceUpdateMode.Never)
 
         Label4.Visible = False
         Label5.Visible = False
@@ -138,6 +140,8 @@ Public Class prefs
         If TextBox1.Text <> TextBox3.Text Then MsgBox("Passwords do not match!", MsgBoxStyle.Information, "Password NOT set...") : Exit Sub
 
         Me.Validate()
+        PasswordONCheckBox.DataBindings("checked").WriteValue()
+        TextBox1.DataBindings("text").WriteValue()
 
         Form1.PasswordBindingSource.EndEdit()
         Form1.PasswordTableAdapter.Update(Form1.Money_dataDataSet.password)

@@ -67,4 +67,21 @@ Public Class ImportTests
         End Using
         Assert.True(Forms.import.Button1.Enabled)
     End Sub
+
+    <Fact>
+    Sub CancelInTheFileDialogImportsNothingAndMakesNoFile()
+        FreshDatabase("INSERT INTO account (seq, bankname, [default]) VALUES (1, 'Current', 1);")
+        Dim preset As String = AppDomain.CurrentDomain.BaseDirectory & "money_data2.db3"
+        If File.Exists(preset) Then File.Delete(preset)
+        Dim main As PFM.Form1 = StartForm1()
+        main.ImportPreviousDatabaseToolStripMenuItem.PerformClick()
+        Pump()
+        Using answers As New DialogAnswers(DialogResult.Yes, DialogResult.Cancel)
+            Forms.import.Button1.PerformClick()
+            Pump()
+            Assert.Equal(2, answers.Captions.Count)
+        End Using
+        Assert.False(File.Exists(preset))
+        Assert.Equal("Current", main.ComboBox1.Text)
+    End Sub
 End Class

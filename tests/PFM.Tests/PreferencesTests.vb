@@ -37,6 +37,7 @@ Public Class PreferencesTests
     Private Shared Sub Type(ByVal preferences As PFM.prefs, ByVal password As String, ByVal again As String)
         preferences.ActiveControl = preferences.TextBox1
         preferences.TextBox1.Text = password
+        preferences.ActiveControl = preferences.TextBox3
         preferences.TextBox3.Text = again
         For Each box As TextBox In {preferences.TextBox1, preferences.TextBox3}
             box.GetType().GetMethod("OnKeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {New KeyEventArgs(Keys.A)})
@@ -51,12 +52,15 @@ Public Class PreferencesTests
         Pump()
         Dim preferences As PFM.prefs = Forms.prefs
         Click(preferences.PasswordONCheckBox)
-        ' As leaving the box for the password does.
-        preferences.PasswordONCheckBox.DataBindings("checked").WriteValue()
         Assert.True(preferences.TextBox1.Visible)
         Using answers As New DialogAnswers()
             Type(preferences, "abc", "abc")
             preferences.Button1.PerformClick()
+            ' Closing the program saves all; the refused password and its tick are not in it.
+            PFM.Module1.DoSave()
+            Assert.Equal(False, QueryScalar("SELECT passwordON FROM password"))
+            Assert.Equal("", QueryScalar("SELECT password FROM password"))
+            Click(preferences.PasswordONCheckBox)
             Type(preferences, "secret12", "secret13")
             Assert.False(preferences.Button1.Enabled)
             Type(preferences, "secret12", "secret12")

@@ -57,4 +57,12 @@ Public Class ReportTests
         End Using
         Assert.Null(main.CrystalReportViewer1.ReportSource)
     End Sub
+
+    <Fact>
+    Sub TransactionsByBudgetHeadingNamesTheChosenAccounts()
+        FreshDatabase(Accounts, "INSERT INTO account (seq, bankname, [default]) VALUES (3, 'Cash Tin', 0);", "INSERT INTO budget VALUES (1, 'Food', 100, 1);")
+        Dim main As PFM.Form1 = StartForm1()
+        RunReport(main, "Transactions by Budget", {"Bank A", "Cash Tin"}, Nothing, Nothing)
+        Assert.Contains("Accounts: Bank A, Cash Tin.", main.CrystalReportViewer1.PageText)
+    End Sub
 End Class

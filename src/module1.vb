@@ -291,7 +291,9 @@ skipbud:
     Sub GetNextTransactionSeq()
         Dim mydv As DataView
         mydv = New DataView(Form1.Money_dataDataSet.Tables("transactions"))
-        mydv.RowFilter = "seq = max(seq)"
+        ' Mono's row filter keeps the max(seq) it first worked out until the table's changes are
+        ' accepted, so the transaction with the largest seq is put first by sorting instead.
+        mydv.Sort = "seq DESC"
         If mydv.Count = 0 Then
             MyTransactionNextSeq = 1
         Else

@@ -62,6 +62,10 @@ Partial Public Class Form1
         ' Mono sizes "N Accounts" wider than the designer's 74 pixels, and the account strip's
         ' overflow button then takes the room of Goto Default Account.
         BindingNavigator1.CanOverflow = False
+        ' Mono's month calendar makes each day as tall as the font's height and draws no day whose
+        ' line is taller; at 8 points the days fit.
+        MonthCalendar1.Font = New Font(MonthCalendar1.Font.FontFamily, 8)
+        DateTimePicker1.CalendarFont = MonthCalendar1.Font
     End Sub
 
     ''' <summary>

@@ -247,7 +247,6 @@ Partial Public Class Form1
     Friend Sub BindAccountLists()
         If AccountBindingSource.Count = 0 Then Exit Sub
         ComboBox1.SelectedIndex = AccountBindingSource.Position
-        Budget_transDataGridView.AllowUserToAddRows = False
         TransactionsDataGridView.DataSource = Nothing
         Budget_transDataGridView.DataSource = Nothing
         SorderDataGridView.DataSource = Nothing
@@ -282,17 +281,29 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Mono's grid fails when the list under its new row changes, as the allocations do whenever
-    ''' another transaction becomes current; so the allocation grid offers its new row only while
-    ''' it has the focus.
+    ''' Mono puts the next transaction's allocations under the allocation grid just after this
+    ''' event, and the grid then fails while it is still editing, or reads the old position in the
+    ''' new list; an allocation typed in its new row would be left out, and the grid would offer no
+    ''' new row again. So the edit is ended (or cancelled where it can't be), a typed allocation
+    ''' committed and an empty one dropped, and the grid let go of its list until the new one is in.
     ''' </summary>
-    Private Sub Budget_transDataGridView_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Budget_transDataGridView.Enter
-        Budget_transDataGridView.AllowUserToAddRows = True
+    Private Sub TransactionsBindingSource_CurrentChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TransactionsBindingSource.CurrentChanged
+        If Not Budget_transDataGridView.EndEdit() Then Budget_transDataGridView.CancelEdit()
+        Dim allocation As DataRowView = TryCast(Budget_transBindingSource.Current, DataRowView)
+        If allocation IsNot Nothing AndAlso allocation.IsNew AndAlso IsDBNull(allocation("budget_desc")) Then
+            Budget_transBindingSource.CancelEdit()
+        Else
+            Budget_transBindingSource.EndEdit()
+        End If
+        GetType(DataGridView).GetField("new_row_editing", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.SetValue(Budget_transDataGridView, False)
+        Budget_transDataGridView.DataSource = Nothing
     End Sub
 
-    Private Sub Budget_transDataGridView_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Budget_transDataGridView.Leave
-        Budget_transDataGridView.EndEdit()
-        Budget_transDataGridView.AllowUserToAddRows = False
+    Private Sub Budget_transBindingSource_ListChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles Budget_transBindingSource.ListChanged
+        If e.ListChangedType = System.ComponentModel.ListChangedType.Reset AndAlso Budget_transDataGridView.DataSource Is Nothing AndAlso TransactionsDataGridView.DataSource IsNot Nothing Then
+            Budget_transDataGridView.DataSource = Budget_transBindingSource
+            CalcBudgetTransUnAllocated()
+        End If
     End Sub
 
     'Our handler to trap unhandled exceptions in standard processes and threads, e.g. Reporting.

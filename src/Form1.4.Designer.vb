@@ -33,7 +33,7 @@ Partial Class Form1
     Friend WithEvents bondacc As System.Windows.Forms.DataGridViewComboBoxColumn
     Friend WithEvents DataGridViewTextBoxColumn15 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Label7 As System.Windows.Forms.Label
-    Friend WithEvents Budget_transDataGridView As System.Windows.Forms.DataGridView
+    Friend WithEvents Budget_transDataGridView As RowValidatingDataGridView
     Friend WithEvents DataGridViewTextBoxColumn8 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents PasswordBindingSource As System.Windows.Forms.BindingSource
     Friend WithEvents PasswordTableAdapter As PFM.money_dataDataSetTableAdapters.passwordTableAdapter

@@ -45,7 +45,7 @@ Partial Class Form1
         Me.TransactionsBindingSource = New System.Windows.Forms.BindingSource(Me.components)
         Me.Money_dataDataSet = New PFM.money_dataDataSet()
         Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
-        Me.Budget_transDataGridView = New System.Windows.Forms.DataGridView()
+        Me.Budget_transDataGridView = New RowValidatingDataGridView()
         Me.DataGridViewTextBoxColumn8 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.DataGridViewTextBoxColumn9 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.BudgetTransDescription = New System.Windows.Forms.DataGridViewComboBoxColumn()

@@ -42,6 +42,14 @@ Public Class RowValidatingDataGridView
     Inherits DataGridView
 
     Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
+        ' Mono moves to the old position of a list it has just been handed, before that position is
+        ' set right for the new list; the move then fails, so the grid has no current cell until
+        ' the position is set.
+        Dim source As BindingSource = TryCast(DataSource, BindingSource)
+        If source IsNot Nothing AndAlso source.Position >= source.Count Then
+            MyBase.SetCurrentCellAddressCore(-1, -1, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+            Return False
+        End If
         Dim leaving As DataGridViewCell = CurrentCell
         If rowIndex >= 0 AndAlso leaving IsNot Nothing AndAlso leaving.RowIndex >= 0 AndAlso leaving.RowIndex < Rows.Count AndAlso leaving.RowIndex <> rowIndex Then
             If IsCurrentCellInEditMode AndAlso Not EndEdit() Then Return False

@@ -62,6 +62,15 @@ Public Class RowValidatingDataGridView
     End Function
 
     ''' <summary>
+    ''' After a message box, Mono leaves the keyboard focus off a grid that is still its form's
+    ''' active control, and a click does not give it back: typing then goes nowhere.
+    ''' </summary>
+    Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
+        If Not Focused AndAlso Not IsCurrentCellInEditMode Then Focus()
+        MyBase.OnMouseDown(e)
+    End Sub
+
+    ''' <summary>
     ''' Mono raises CellValidated before it writes the edited value to the cell, so the handlers
     ''' would read the old value; it is written first here.
     ''' </summary>

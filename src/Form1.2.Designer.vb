@@ -38,7 +38,7 @@ Partial Class Form1
     Friend WithEvents TableLayoutPanel2 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents SorderBindingSource As System.Windows.Forms.BindingSource
     Friend WithEvents SorderTableAdapter As PFM.money_dataDataSetTableAdapters.sorderTableAdapter
-    Friend WithEvents SorderDataGridView As System.Windows.Forms.DataGridView
+    Friend WithEvents SorderDataGridView As RowValidatingDataGridView
     Friend WithEvents BindingNavigator2 As System.Windows.Forms.BindingNavigator
     Friend WithEvents BindingNavigatorCountItem2 As System.Windows.Forms.ToolStripLabel
     Friend WithEvents BindingNavigatorMoveFirstItem1 As System.Windows.Forms.ToolStripButton

@@ -147,6 +147,7 @@ Partial Public Class Form1
             PasswordBindingSource.Position = index2
             strPassword = PasswordBindingSource.Item(0).item("password").ToString()
             login.ShowDialog()
+            login.Dispose() ' Mono fails to finalize a dialog left undisposed.
             If pleaseExit Then
                 Me.Close()
                 Exit Sub

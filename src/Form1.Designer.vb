@@ -127,7 +127,7 @@ Partial Class Form1
         Me.TabPage1 = New System.Windows.Forms.TabPage()
         Me.TabPage2 = New System.Windows.Forms.TabPage()
         Me.TableLayoutPanel2 = New System.Windows.Forms.TableLayoutPanel()
-        Me.SorderDataGridView = New System.Windows.Forms.DataGridView()
+        Me.SorderDataGridView = New RowValidatingDataGridView()
         Me.DataGridViewTextBoxColumn1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.PaymentDescription = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.PaymentCredit = New System.Windows.Forms.DataGridViewTextBoxColumn()

@@ -51,8 +51,20 @@ Public Class RowValidatingDataGridView
             Return False
         End If
         Dim leaving As DataGridViewCell = CurrentCell
+        ' Mono writes an edited value straight into its row, and a value that sorts the row elsewhere
+        ' then makes the grid's rows anew while it is still editing, and the value goes on into the
+        ' row now at that place. So the row takes the value as an edit of its own, sorted only once
+        ' the grid's edit has ended, and the move is then left undone.
+        If rowIndex >= 0 AndAlso IsCurrentCellInEditMode Then
+            Dim item As DataRowView = TryCast(If(source IsNot Nothing AndAlso source.Position >= 0, source.Current, Nothing), DataRowView)
+            If item IsNot Nothing AndAlso item.IsNew Then item = Nothing
+            If item IsNot Nothing Then item.BeginEdit()
+            Dim ended As Boolean = EndEdit()
+            If item IsNot Nothing Then item.EndEdit()
+            If Not ended Then Return False
+            If leaving.RowIndex < 0 OrElse leaving.DataGridView IsNot Me Then Return False
+        End If
         If rowIndex >= 0 AndAlso leaving IsNot Nothing AndAlso leaving.RowIndex >= 0 AndAlso leaving.RowIndex < Rows.Count AndAlso leaving.RowIndex <> rowIndex Then
-            If IsCurrentCellInEditMode AndAlso Not EndEdit() Then Return False
             Dim e As New DataGridViewCellCancelEventArgs(leaving.ColumnIndex, leaving.RowIndex)
             OnRowValidating(e)
             If e.Cancel Then Return False
@@ -71,11 +83,20 @@ Public Class RowValidatingDataGridView
     End Sub
 
     ''' <summary>
+    ''' Mono reads an amount back from its text without the cell's currency style, so "£80.00" left
+    ''' as it was is refused; the box for editing an amount is given the plain number.
+    ''' </summary>
+    Protected Overrides Sub OnEditingControlShowing(ByVal e As DataGridViewEditingControlShowingEventArgs)
+        MyBase.OnEditingControlShowing(e)
+        If TypeOf CurrentCell.Value Is Decimal Then e.Control.Text = CDec(CurrentCell.Value).ToString("0.00")
+    End Sub
+
+    ''' <summary>
     ''' Mono raises CellValidated before it writes the edited value to the cell, so the handlers
-    ''' would read the old value; it is written first here.
+    ''' would read the old amount; an amount is written first here.
     ''' </summary>
     Protected Overrides Sub OnCellValidated(ByVal e As DataGridViewCellEventArgs)
-        If IsCurrentCellInEditMode Then CurrentCell.Value = CurrentCell.ParseFormattedValue(CurrentCell.EditedFormattedValue, CurrentCell.InheritedStyle, Nothing, Nothing)
+        If IsCurrentCellInEditMode AndAlso CurrentCell.ValueType Is GetType(Decimal) Then CurrentCell.Value = CurrentCell.ParseFormattedValue(CurrentCell.EditedFormattedValue, CurrentCell.InheritedStyle, Nothing, Nothing)
         MyBase.OnCellValidated(e)
     End Sub
 End Class

@@ -54,6 +54,7 @@ Public Class backup
                     Form1.PasswordBindingSource.Position = SearchIndex
                     strPassword = Form1.PasswordBindingSource.Item(0).item("password").ToString()
                     login.ShowDialog()
+                    login.Dispose() ' Mono fails to finalize a dialog left undisposed.
                     ' If pleaseExit is set after the login dialog, the window closes before any
                     ' other table is reloaded.
                     If pleaseExit Then

@@ -127,6 +127,7 @@ Public Class import
 
                 If passwordrequired = True Then
                     login.ShowDialog()
+                    login.Dispose() ' Mono fails to finalize a dialog left undisposed.
                     ' If pleaseExit is set once the login dialog closes, the form closes before
                     ' anything is deleted.
                     If pleaseExit = True Then

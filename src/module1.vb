@@ -1436,6 +1436,9 @@ bondfound:
             Form1.SorderDataGridView.Columns("PaymentsEndDate").DefaultCellStyle.Format = ("dd/MM/yyyy")
             Form1.SorderDataGridView.Columns("PaymentsNextDate").DefaultCellStyle.Format = ("dd/MM/yyyy")
         End If
+        ' Mono does not redraw a grid when a column's format changes.
+        Form1.TransactionsDataGridView.Invalidate()
+        Form1.SorderDataGridView.Invalidate()
     End Sub
 
     Sub Main()

@@ -159,6 +159,7 @@ Public Class prefs
     End Sub
     Private Sub askforpassword()
         login.ShowDialog()
+        login.Dispose() ' Mono fails to finalize a dialog left undisposed.
         If pleaseExit = True Then Me.Close() : Exit Sub
         ' dump password....
 

@@ -51,18 +51,10 @@ Public Class RowValidatingDataGridView
             Return False
         End If
         Dim leaving As DataGridViewCell = CurrentCell
-        ' Mono writes an edited value straight into its row, and a value that sorts the row elsewhere
-        ' then makes the grid's rows anew while it is still editing, and the value goes on into the
-        ' row now at that place. So the row takes the value as an edit of its own, sorted only once
-        ' the grid's edit has ended, and the move is then left undone.
+        ' The edit is ended before Mono picks the cell to move to, as it may sort the rows anew.
         If rowIndex >= 0 AndAlso IsCurrentCellInEditMode Then
-            Dim item As DataRowView = TryCast(If(source IsNot Nothing AndAlso source.Position >= 0, source.Current, Nothing), DataRowView)
-            If item IsNot Nothing AndAlso item.IsNew Then item = Nothing
-            If item IsNot Nothing Then item.BeginEdit()
-            Dim ended As Boolean = EndEdit()
-            If item IsNot Nothing Then item.EndEdit()
-            If Not ended Then Return False
-            If leaving.RowIndex < 0 OrElse leaving.DataGridView IsNot Me Then Return False
+            If Not EndEdit() Then Return False
+            leaving = CurrentCell
         End If
         If rowIndex >= 0 AndAlso leaving IsNot Nothing AndAlso leaving.RowIndex >= 0 AndAlso leaving.RowIndex < Rows.Count AndAlso leaving.RowIndex <> rowIndex Then
             Dim e As New DataGridViewCellCancelEventArgs(leaving.ColumnIndex, leaving.RowIndex)
@@ -74,11 +66,33 @@ Public Class RowValidatingDataGridView
     End Function
 
     ''' <summary>
-    ''' After a message box, Mono leaves the keyboard focus off a grid that is still its form's
-    ''' active control, and a click does not give it back: typing then goes nowhere.
+    ''' Mono writes an edited value straight into its row, and a value that sorts the row elsewhere
+    ''' then makes the grid's rows anew while it is still editing, and the value goes on into the
+    ''' row now at that place. So the row takes the value as an edit of its own, sorted only once
+    ''' the grid's edit has ended.
+    ''' </summary>
+    Public Shadows Function EndEdit() As Boolean
+        Dim source As BindingSource = TryCast(DataSource, BindingSource)
+        Dim item As DataRowView = Nothing
+        If IsCurrentCellInEditMode AndAlso source IsNot Nothing AndAlso source.Position >= 0 AndAlso source.Position < source.Count Then item = TryCast(source.Current, DataRowView)
+        If item IsNot Nothing AndAlso item.IsNew Then item = Nothing
+        If item IsNot Nothing Then item.BeginEdit()
+        Dim ended As Boolean = MyBase.EndEdit()
+        If item IsNot Nothing Then item.EndEdit()
+        Return ended
+    End Function
+
+    ''' <summary>
+    ''' A click ends the edit as EndEdit does, before Mono's own. After a message box, Mono leaves
+    ''' the keyboard focus off a grid that is still its form's active control, and a click does not
+    ''' give it back: typing then goes nowhere.
     ''' </summary>
     Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
-        If Not Focused AndAlso Not IsCurrentCellInEditMode Then Focus()
+        If IsCurrentCellInEditMode Then
+            EndEdit()
+        ElseIf Not Focused Then
+            Focus()
+        End If
         MyBase.OnMouseDown(e)
     End Sub
 

@@ -217,4 +217,94 @@ Public Class AccountAndTransactionTests
         Assert.Equal("Credit", grid.CurrentCell.OwningColumn.Name)
         Assert.Equal(0D, CDec(main.Money_dataDataSet.transactions.FindByseq(2)("credit")))
     End Sub
+
+    Private Shared Function RowOf(ByVal grid As DataGridView, ByVal seq As Long) As DataGridViewRow
+        Return grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) Not IsDBNull(r.Cells("Seq").Value) AndAlso CLng(r.Cells("Seq").Value) = seq)
+    End Function
+
+    ''' <summary>Types into a cell as the keys do: the grid opens its editing box on the cell.</summary>
+    Private Shared Sub TypeInto(ByVal grid As DataGridView, ByVal cell As DataGridViewCell, ByVal text As String)
+        grid.CurrentCell = cell
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = text
+    End Sub
+
+    <Fact>
+    Sub LeavingARowRunsItsChecksAndAddTransactionComesBack()
+        FreshDatabase(Banks, Transactions)
+        Dim main As PFM.Form1 = StartForm1()
+        Dim grid As DataGridView = main.TransactionsDataGridView
+        main.ToolStripButton1.PerformClick()
+        Assert.False(main.ToolStripButton1.Enabled)
+        Using answers As New DialogAnswers()
+            grid.CurrentCell = RowOf(grid, 2).Cells("Description")
+            Assert.Contains("Transaction row validation error...", answers.Captions)
+        End Using
+        Assert.Equal(4L, CLng(grid("Seq", grid.CurrentCell.RowIndex).Value))
+        TypeInto(grid, RowOf(grid, 4).Cells("Description"), "Shoes")
+        grid.CurrentCell = RowOf(grid, 2).Cells("Description")
+        Assert.True(main.ToolStripButton1.Enabled)
+        TypeInto(grid, RowOf(grid, 2).Cells("Credit"), "5")
+        Using answers As New DialogAnswers()
+            grid.CurrentCell = RowOf(grid, 1).Cells("Credit")
+            Assert.Contains("Row Transaction validation error...", answers.Captions)
+        End Using
+        Assert.Equal(2L, CLng(grid("Seq", grid.CurrentCell.RowIndex).Value))
+    End Sub
+
+    <Fact>
+    Sub ADateChangedInItsDatePickerIsKeptAndTheBalancesFollow()
+        FreshDatabase(Banks, Transactions)
+        Dim main As PFM.Form1 = StartForm1()
+        Dim grid As DataGridView = main.TransactionsDataGridView
+        grid.CurrentCell = RowOf(grid, 3).Cells("MyDate")
+        grid.BeginEdit(True)
+        CType(grid.EditingControl, DateTimePicker).Value = New Date(2026, 11, 30)
+        grid.CurrentCell = grid.Rows(2).Cells("Description")
+        Dim fuel As DataRow = main.Money_dataDataSet.transactions.FindByseq(3)
+        Assert.Equal(New Date(2026, 11, 30), CDate(fuel("date")))
+        Assert.Equal(New Date(2026, 12, 1), CDate(main.Money_dataDataSet.transactions.FindByseq(1)("date")))
+        Assert.Equal(-20D, CDec(fuel("balance")))
+        Assert.Equal(950D, CDec(main.Money_dataDataSet.transactions.FindByseq(2)("balance")))
+    End Sub
+
+    <Fact>
+    Sub SwitchingAccountFromALateTransactionShowsTheOtherAccount()
+        FreshDatabase(Banks, Transactions, "INSERT INTO transactions VALUES (4, 5, 0, '2026-12-04 00:00:00', 0, 'Refund', 'Bank Z', 5);")
+        Dim main As PFM.Form1 = StartForm1()
+        Dim grid As DataGridView = main.TransactionsDataGridView
+        grid.CurrentCell = grid.Rows(2).Cells("Description")
+        main.ComboBox1.SelectedIndex = 1
+        Pump()
+        Assert.Equal("Bank Z", main.ComboBox1.Text)
+        Assert.Equal("Refund", CType(main.TransactionsBindingSource.Current, DataRowView)("description"))
+        Assert.Equal(1, grid.Rows.Count)
+    End Sub
+
+    <Fact>
+    Sub AFirstAllocationIsEnteredInTheNewRowAndSavedAndTheFiguresFollowTheTransaction()
+        FreshDatabase(Banks, Transactions, Budgets)
+        Dim main As PFM.Form1 = StartForm1()
+        Dim grid As DataGridView = main.TransactionsDataGridView
+        Dim split As DataGridView = main.Budget_transDataGridView
+        grid.CurrentCell = RowOf(grid, 3).Cells("Description")
+        Pump()
+        Assert.Equal("£20.00", main.TextBox3.Text)
+        split.Focus()
+        split.CurrentCell = split.Rows(split.Rows.Count - 1).Cells("BudgetTransDescription")
+        split.BeginEdit(True)
+        Dim budgetList As ComboBox = CType(split.EditingControl, ComboBox)
+        budgetList.SelectedIndex = budgetList.FindStringExact("Food")
+        split.CurrentCell = split.Rows(split.CurrentCell.RowIndex).Cells("BudgetTransValue")
+        TypeInto(split, split.CurrentCell, "20")
+        grid.CurrentCell = RowOf(grid, 2).Cells("Description")
+        Pump()
+        Assert.Equal("£30.00", main.TextBox1.Text)
+        Assert.Equal("£0.00", main.TextBox3.Text)
+        grid.CurrentCell = RowOf(grid, 1).Cells("Description")
+        Pump()
+        Assert.Equal("£1,000.00", main.TextBox3.Text)
+        PFM.Module1.DoSave()
+        Assert.Equal(20D, Convert.ToDecimal(QueryScalar("SELECT value FROM budget_trans WHERE link_trans_seq = 3 AND budget_desc = 'Food'")))
+    End Sub
 End Class

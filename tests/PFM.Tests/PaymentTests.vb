@@ -147,4 +147,24 @@ Public Class PaymentTests
         grid.CurrentCell = grid.Rows(0).Cells("PaymentDebit")
         Assert.Equal("The payment description is too long.", grid.Rows(0).Cells("PaymentDescription").ErrorText)
     End Sub
+
+    <Fact>
+    Sub APaymentRenamedSoItSortsElsewhereIsSavedAndAnAmountLeftAsItWasIsKept()
+        FreshDatabase(Banks, Payment(1, "Alpha", "Monthly", "2030-01-20", "2030-01-20"), Payment(2, "Beta", "Monthly", "2030-01-21", "2030-01-21"))
+        Dim main As PFM.Form1 = StartForm1()
+        Dim grid As DataGridView = main.SorderDataGridView
+        Using answers As New DialogAnswers()
+            grid.CurrentCell = grid.Rows(0).Cells("PaymentDebit")
+            grid.BeginEdit(True)
+            grid.CurrentCell = grid.Rows(0).Cells("PaymentDescription")
+            grid.BeginEdit(True)
+            grid.EditingControl.Text = "Zed"
+            grid.CurrentCell = grid.Rows(0).Cells("PaymentCredit")
+            Assert.Empty(answers.Captions)
+        End Using
+        PFM.Module1.DoSave()
+        Assert.Equal("Zed", QueryScalar("SELECT sodescription FROM sorder WHERE soindex = 1"))
+        Assert.Equal("Beta", QueryScalar("SELECT sodescription FROM sorder WHERE soindex = 2"))
+        Assert.Equal(10D, Convert.ToDecimal(QueryScalar("SELECT soamountdebit FROM sorder WHERE soindex = 1")))
+    End Sub
 End Class

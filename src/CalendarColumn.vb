@@ -82,6 +82,8 @@ Partial Public Class Form1
 
         Public Sub ApplyCellStyleToEditingControl(ByVal dataGridViewCellStyle As DataGridViewCellStyle) Implements IDataGridViewEditingControl.ApplyCellStyleToEditingControl
             Font = dataGridViewCellStyle.Font
+            ' As Form1's calendars: Mono draws the days of a month calendar at 8 points.
+            CalendarFont = New Font(Font.FontFamily, 8)
             CalendarForeColor = dataGridViewCellStyle.ForeColor
             CalendarMonthBackground = dataGridViewCellStyle.BackColor
         End Sub

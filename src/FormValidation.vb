@@ -50,6 +50,12 @@ Public Class RowValidatingDataGridView
             MyBase.SetCurrentCellAddressCore(-1, -1, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
             Return False
         End If
+        ' Mono adds a row to the list whenever the grid's new row becomes current, as it does when the
+        ' list's last row goes; so only a move of the user's own, with the grid focused, goes there.
+        If AllowUserToAddRows AndAlso rowIndex >= 0 AndAlso rowIndex = NewRowIndex AndAlso Not ContainsFocus Then
+            MyBase.SetCurrentCellAddressCore(-1, -1, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+            Return False
+        End If
         Dim leaving As DataGridViewCell = CurrentCell
         ' The edit is ended before Mono picks the cell to move to, as it may sort the rows anew.
         If rowIndex >= 0 AndAlso IsCurrentCellInEditMode Then
@@ -110,7 +116,7 @@ Public Class RowValidatingDataGridView
     ''' would read the old amount; an amount is written first here.
     ''' </summary>
     Protected Overrides Sub OnCellValidated(ByVal e As DataGridViewCellEventArgs)
-        If IsCurrentCellInEditMode AndAlso CurrentCell.ValueType Is GetType(Decimal) Then CurrentCell.Value = CurrentCell.ParseFormattedValue(CurrentCell.EditedFormattedValue, CurrentCell.InheritedStyle, Nothing, Nothing)
+        If IsCurrentCellInEditMode AndAlso TypeOf CurrentCell.Value Is Decimal Then CurrentCell.Value = CurrentCell.ParseFormattedValue(CurrentCell.EditedFormattedValue, CurrentCell.InheritedStyle, Nothing, Nothing)
         MyBase.OnCellValidated(e)
     End Sub
 End Class

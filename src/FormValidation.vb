@@ -36,7 +36,8 @@ End Class
 ''' <summary>
 ''' Mono's DataGridView never raises RowValidating or RowValidated. This grid raises them when its
 ''' current cell is moved to another row, before the move, as Windows does when a row is left; a
-''' cancelled RowValidating keeps the current cell on its row.
+''' cancelled RowValidating keeps the current cell on its row. It also mends the other faults of
+''' Mono's grid that the main window's grids meet, each told below.
 ''' </summary>
 Public Class RowValidatingDataGridView
     Inherits DataGridView

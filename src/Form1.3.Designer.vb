@@ -48,7 +48,7 @@ Partial Class Form1
     Friend WithEvents BindingNavigatorMoveNextItem2 As System.Windows.Forms.ToolStripButton
     Friend WithEvents BindingNavigatorMoveLastItem2 As System.Windows.Forms.ToolStripButton
     Friend WithEvents BindingNavigatorSeparator6 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents BudgetDataGridView As System.Windows.Forms.DataGridView
+    Friend WithEvents BudgetDataGridView As RowValidatingDataGridView
     Friend WithEvents TableLayoutPanel5 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents ToolStripButton10 As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripButton11 As System.Windows.Forms.ToolStripButton

@@ -173,7 +173,7 @@ Partial Class Form1
         Me.ToolStripButton17 = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripButton19 = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripButton18 = New System.Windows.Forms.ToolStripButton()
-        Me.BudgetDataGridView = New System.Windows.Forms.DataGridView()
+        Me.BudgetDataGridView = New RowValidatingDataGridView()
         Me.budgetseq = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.budgetdescription = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.amount = New System.Windows.Forms.DataGridViewTextBoxColumn()

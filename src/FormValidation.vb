@@ -53,7 +53,8 @@ Public Class RowValidatingDataGridView
         End If
         ' Mono adds a row to the list whenever the grid's new row becomes current, as it does when the
         ' list's last row goes; so only a move of the user's own, with the grid focused, goes there.
-        If AllowUserToAddRows AndAlso rowIndex >= 0 AndAlso rowIndex = NewRowIndex AndAlso Not ContainsFocus Then
+        ' While Mono binds a list, the last row is a row of the list, not yet the new row.
+        If AllowUserToAddRows AndAlso rowIndex >= 0 AndAlso rowIndex = NewRowIndex AndAlso Not ContainsFocus AndAlso (source Is Nothing OrElse rowIndex >= source.Count) Then
             MyBase.SetCurrentCellAddressCore(-1, -1, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
             Return False
         End If
@@ -71,6 +72,16 @@ Public Class RowValidatingDataGridView
         End If
         Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
     End Function
+
+    ''' <summary>
+    ''' Mono takes away the new row while it is the current one, before it adds the list's new
+    ''' item in its place; that move cancelled the new item at once, and on an empty list a second
+    ''' one was added, so the grid's rows no longer matched the list. The new row is left first.
+    ''' </summary>
+    Protected Overrides Sub OnUserAddedRow(ByVal e As DataGridViewRowEventArgs)
+        MyBase.SetCurrentCellAddressCore(-1, -1, False, False, False)
+        MyBase.OnUserAddedRow(e)
+    End Sub
 
     ''' <summary>
     ''' Mono writes an edited value straight into its row, and a value that sorts the row elsewhere
@@ -105,11 +116,15 @@ Public Class RowValidatingDataGridView
 
     ''' <summary>
     ''' Mono reads an amount back from its text without the cell's currency style, so "£80.00" left
-    ''' as it was is refused; the box for editing an amount is given the plain number.
+    ''' as it was is refused; the box for editing an amount is given the plain number. Mono's list
+    ''' of a cell bound to a binding source shows that source's current item, not the cell's value,
+    ''' so the cell's value is chosen in it.
     ''' </summary>
     Protected Overrides Sub OnEditingControlShowing(ByVal e As DataGridViewEditingControlShowingEventArgs)
         MyBase.OnEditingControlShowing(e)
         If TypeOf CurrentCell.Value Is Decimal Then e.Control.Text = CDec(CurrentCell.Value).ToString("0.00")
+        Dim list As ComboBox = TryCast(e.Control, ComboBox)
+        If list IsNot Nothing AndAlso list.DataSource IsNot Nothing Then list.SelectedIndex = list.FindStringExact(CStr(CurrentCell.FormattedValue))
     End Sub
 
     ''' <summary>

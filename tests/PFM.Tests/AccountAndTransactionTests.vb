@@ -307,4 +307,65 @@ Public Class AccountAndTransactionTests
         PFM.Module1.DoSave()
         Assert.Equal(20D, Convert.ToDecimal(QueryScalar("SELECT value FROM budget_trans WHERE link_trans_seq = 3 AND budget_desc = 'Food'")))
     End Sub
+
+    Private Shared Sub Raise(ByVal grid As DataGridView, ByVal method As String, ByVal args As Object)
+        GetType(DataGridView).GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {args})
+    End Sub
+
+    <Fact>
+    Sub AFirstAllocationCommittedWithEnterIsSavedAfterAnotherTransactionIsChosen()
+        FreshDatabase(Banks, Transactions, Budgets)
+        Dim main As PFM.Form1 = StartForm1()
+        Dim grid As DataGridView = main.TransactionsDataGridView
+        Dim split As DataGridView = main.Budget_transDataGridView
+        grid.CurrentCell = RowOf(grid, 3).Cells("Description")
+        Pump()
+        split.Focus()
+        split.CurrentCell = split.Rows(0).Cells("BudgetTransDescription")
+        split.BeginEdit(True)
+        Dim budgetList As ComboBox = CType(split.EditingControl, ComboBox)
+        budgetList.SelectedIndex = budgetList.FindStringExact("Food")
+        TypeInto(split, split.Rows(0).Cells("BudgetTransValue"), "20")
+        Raise(split, "ProcessDialogKey", Keys.Return)
+        Assert.Equal(1, split.CurrentCell.RowIndex)
+        Assert.Equal(20D, split.Rows(0).Cells("BudgetTransValue").Value)
+        grid.CurrentCell = RowOf(grid, 2).Cells("Description")
+        Pump()
+        PFM.Module1.DoSave()
+        Assert.Equal("2:30,3:20", QueryScalar("SELECT group_concat(link_trans_seq || ':' || value) FROM (SELECT * FROM budget_trans ORDER BY link_trans_seq)"))
+    End Sub
+
+    <Fact>
+    Sub AnAllocationHasACurrentCellForItsRightClickAndItsListShowsItsOwnBudget()
+        FreshDatabase(Banks, Transactions, Budgets, "INSERT INTO budget VALUES (2, 'Bills', 50, 0);")
+        Dim main As PFM.Form1 = StartForm1()
+        Dim grid As DataGridView = main.TransactionsDataGridView
+        Dim split As DataGridView = main.Budget_transDataGridView
+        main.BudgetBindingSource.Position = main.BudgetBindingSource.Find("description", "Bills")
+        grid.CurrentCell = RowOf(grid, 2).Cells("Description")
+        Pump()
+        Raise(split, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 5, 30, 0))
+        Assert.Equal(0, split.CurrentCell.RowIndex)
+        split.Focus()
+        split.CurrentCell = split.Rows(0).Cells("BudgetTransDescription")
+        split.BeginEdit(True)
+        Assert.Equal("Food", split.EditingControl.Text)
+        grid.CurrentCell = RowOf(grid, 1).Cells("Description")
+        PFM.Module1.DoSave()
+        Assert.Equal("Food", QueryScalar("SELECT budget_desc FROM budget_trans WHERE seq = 1"))
+    End Sub
+
+    <Fact>
+    Sub ABudgetAmountLeftAsShownIsKept()
+        FreshDatabase(Banks, Budgets, "INSERT INTO budget VALUES (2, 'Fuel', 50, 0);")
+        Dim main As PFM.Form1 = StartForm1()
+        Dim budgetGrid As DataGridView = main.BudgetDataGridView
+        Using answers As New DialogAnswers()
+            budgetGrid.CurrentCell = budgetGrid.Rows(0).Cells("amount")
+            budgetGrid.BeginEdit(True)
+            budgetGrid.CurrentCell = budgetGrid.Rows(1).Cells("budgetdescription")
+            Assert.Empty(answers.Captions)
+        End Using
+        Assert.Equal(100D, CDec(main.Money_dataDataSet.budget.FindByseq(1)("amount")))
+    End Sub
 End Class

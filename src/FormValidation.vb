@@ -70,8 +70,68 @@ Public Class RowValidatingDataGridView
             If e.Cancel Then Return False
             OnRowValidated(New DataGridViewCellEventArgs(leaving.ColumnIndex, leaving.RowIndex))
         End If
-        Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+        Dim withinNewItem As Boolean = rowIndex >= 0 AndAlso InNewItem()
+        If withinNewItem AndAlso rowIndex <> CurrentCell.RowIndex Then
+            LeaveNewItem()
+            withinNewItem = False
+        End If
+        If withinNewItem Then MonoField("allowUserToAddRows").SetValue(Me, False)
+        Try
+            Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+        Finally
+            If withinNewItem Then MonoField("allowUserToAddRows").SetValue(Me, True)
+        End Try
     End Function
+
+    ''' <summary>
+    ''' Mono ends the list's new item when an edit of one of its cells ends, and moves on into a
+    ''' further new row; it cancels the item on any move from one of its cells. Windows does both
+    ''' only when the row is left. So within that row Mono's new row is set aside, and the item is
+    ''' ended when its row is left, or cancelled if nothing was entered in it.
+    ''' </summary>
+    Private newItemEntered As Boolean
+
+    Private Shared Function MonoField(ByVal name As String) As Reflection.FieldInfo
+        Return GetType(DataGridView).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+    End Function
+
+    Private Function InNewItem() As Boolean
+        Return CurrentCell IsNot Nothing AndAlso CurrentCell.RowIndex = NewRowIndex AndAlso CBool(MonoField("new_row_editing").GetValue(Me))
+    End Function
+
+    Private Sub LeaveNewItem()
+        Dim source As BindingSource = TryCast(DataSource, BindingSource)
+        Dim item As DataRowView = TryCast(source.Current, DataRowView)
+        MonoField("new_row_editing").SetValue(Me, False)
+        MyBase.SetCurrentCellAddressCore(-1, -1, False, False, False)
+        If item IsNot Nothing AndAlso item.IsNew AndAlso newItemEntered Then
+            source.EndEdit()
+        ElseIf item IsNot Nothing AndAlso item.IsNew Then
+            source.CancelEdit()
+        End If
+        newItemEntered = False
+        GetType(DataGridView).GetMethod("PrepareEditingRow", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Me, {False, False})
+    End Sub
+
+    ''' <summary>
+    ''' When the list's new item is ended, the list tells of it as an added item, and Mono adds a
+    ''' second row for it, a row with no item in which an entry would be lost; so once Mono has
+    ''' taken the list's news, a row beyond the list's items is taken away.
+    ''' </summary>
+    Protected Overrides Sub OnDataBindingComplete(ByVal e As DataGridViewBindingCompleteEventArgs)
+        Dim manager As CurrencyManager = CType(BindingContext(DataSource, DataMember), CurrencyManager)
+        RemoveHandler manager.ListChanged, AddressOf ListChangedAfterMono
+        AddHandler manager.ListChanged, AddressOf ListChangedAfterMono
+        MyBase.OnDataBindingComplete(e)
+    End Sub
+
+    Private Sub ListChangedAfterMono(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs)
+        Dim source As BindingSource = TryCast(DataSource, BindingSource)
+        Dim rowsOfItems As Integer = Rows.Count - If(MonoField("editing_row").GetValue(Me) Is Nothing, 0, 1)
+        If e.ListChangedType = System.ComponentModel.ListChangedType.ItemAdded AndAlso source IsNot Nothing AndAlso rowsOfItems > source.Count Then
+            Rows.GetType().GetMethod("RemoveAtInternal", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Rows, {rowsOfItems - 1})
+        End If
+    End Sub
 
     ''' <summary>
     ''' Mono takes away the new row while it is the current one, before it adds the list's new
@@ -79,6 +139,7 @@ Public Class RowValidatingDataGridView
     ''' one was added, so the grid's rows no longer matched the list. The new row is left first.
     ''' </summary>
     Protected Overrides Sub OnUserAddedRow(ByVal e As DataGridViewRowEventArgs)
+        newItemEntered = False
         MyBase.SetCurrentCellAddressCore(-1, -1, False, False, False)
         MyBase.OnUserAddedRow(e)
     End Sub
@@ -94,10 +155,20 @@ Public Class RowValidatingDataGridView
         Dim item As DataRowView = Nothing
         If IsCurrentCellInEditMode AndAlso source IsNot Nothing AndAlso source.Position >= 0 AndAlso source.Position < source.Count Then item = TryCast(source.Current, DataRowView)
         If item IsNot Nothing AndAlso item.IsNew Then item = Nothing
-        If item IsNot Nothing Then item.BeginEdit()
-        Dim ended As Boolean = MyBase.EndEdit()
-        If item IsNot Nothing Then item.EndEdit()
-        Return ended
+        Dim newItem As Boolean = IsCurrentCellInEditMode AndAlso InNewItem()
+        If newItem Then MonoField("allowUserToAddRows").SetValue(Me, False)
+        Try
+            ' Windows reads an empty text back as an empty value; Mono fails on it for an amount,
+            ' so an empty cell left empty is left as it was.
+            If IsCurrentCellInEditMode AndAlso IsDBNull(CurrentCell.Value) AndAlso EditingControl.Text = "" Then Return CancelEdit()
+            If item IsNot Nothing Then item.BeginEdit()
+            Dim ended As Boolean = MyBase.EndEdit()
+            newItemEntered = newItemEntered OrElse (newItem AndAlso ended)
+            If item IsNot Nothing Then item.EndEdit()
+            Return ended
+        Finally
+            If newItem Then MonoField("allowUserToAddRows").SetValue(Me, True)
+        End Try
     End Function
 
     ''' <summary>

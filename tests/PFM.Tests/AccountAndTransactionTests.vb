@@ -312,8 +312,18 @@ Public Class AccountAndTransactionTests
         GetType(DataGridView).GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {args})
     End Sub
 
+    ''' <summary>Picks a budget in the allocation grid's new row, types the value and presses Enter.</summary>
+    Private Shared Sub AllocateInTheNewRow(ByVal split As DataGridView, ByVal budget As String, ByVal value As String)
+        split.CurrentCell = split.Rows(split.NewRowIndex).Cells("BudgetTransDescription")
+        split.BeginEdit(True)
+        Dim budgetList As ComboBox = CType(split.EditingControl, ComboBox)
+        budgetList.SelectedIndex = budgetList.FindStringExact(budget)
+        TypeInto(split, split.Rows(split.CurrentCell.RowIndex).Cells("BudgetTransValue"), value)
+        Raise(split, "ProcessDialogKey", Keys.Return)
+    End Sub
+
     <Fact>
-    Sub AFirstAllocationCommittedWithEnterIsSavedAfterAnotherTransactionIsChosen()
+    Sub AllocationsCommittedWithEnterAreSavedAfterAnotherTransactionIsChosen()
         FreshDatabase(Banks, Transactions, Budgets)
         Dim main As PFM.Form1 = StartForm1()
         Dim grid As DataGridView = main.TransactionsDataGridView
@@ -321,18 +331,33 @@ Public Class AccountAndTransactionTests
         grid.CurrentCell = RowOf(grid, 3).Cells("Description")
         Pump()
         split.Focus()
-        split.CurrentCell = split.Rows(0).Cells("BudgetTransDescription")
-        split.BeginEdit(True)
-        Dim budgetList As ComboBox = CType(split.EditingControl, ComboBox)
-        budgetList.SelectedIndex = budgetList.FindStringExact("Food")
-        TypeInto(split, split.Rows(0).Cells("BudgetTransValue"), "20")
-        Raise(split, "ProcessDialogKey", Keys.Return)
-        Assert.Equal(1, split.CurrentCell.RowIndex)
-        Assert.Equal(20D, split.Rows(0).Cells("BudgetTransValue").Value)
+        AllocateInTheNewRow(split, "Food", "15")
+        Assert.Equal(split.NewRowIndex, split.CurrentCell.RowIndex)
+        AllocateInTheNewRow(split, "Food", "5")
+        Assert.Equal(3, split.Rows.Count)
         grid.CurrentCell = RowOf(grid, 2).Cells("Description")
         Pump()
         PFM.Module1.DoSave()
-        Assert.Equal("2:30,3:20", QueryScalar("SELECT group_concat(link_trans_seq || ':' || value) FROM (SELECT * FROM budget_trans ORDER BY link_trans_seq)"))
+        Assert.Equal("2:30,3:15,3:5", QueryScalar("SELECT group_concat(link_trans_seq || ':' || value) FROM (SELECT * FROM budget_trans ORDER BY seq)"))
+    End Sub
+
+    <Fact>
+    Sub AnEmptyAmountLeftEmptyInTheNewRowLetsTheUserMoveOnAndSavesNothing()
+        FreshDatabase(Banks, Transactions, Budgets)
+        Dim main As PFM.Form1 = StartForm1()
+        Dim grid As DataGridView = main.TransactionsDataGridView
+        Dim split As DataGridView = main.Budget_transDataGridView
+        grid.CurrentCell = RowOf(grid, 2).Cells("Description")
+        Pump()
+        split.Focus()
+        split.CurrentCell = split.Rows(split.NewRowIndex).Cells("BudgetTransValue")
+        split.BeginEdit(True)
+        split.CurrentCell = split.Rows(split.CurrentCell.RowIndex).Cells("BudgetTransDescription")
+        Assert.Equal("BudgetTransDescription", split.CurrentCell.OwningColumn.Name)
+        grid.CurrentCell = RowOf(grid, 1).Cells("Description")
+        Pump()
+        PFM.Module1.DoSave()
+        Assert.Equal(1L, QueryScalar("SELECT count(*) FROM budget_trans"))
     End Sub
 
     <Fact>

@@ -43,6 +43,8 @@ Public Class RowValidatingDataGridView
     Inherits DataGridView
 
     Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
+        ' A move to no cell comes from the list, which ends or cancels its new item itself.
+        If rowIndex < 0 AndAlso InNewItem() Then MonoField("new_row_editing").SetValue(Me, False)
         ' Mono moves to the old position of a list it has just been handed, before that position is
         ' set right for the new list; the move then fails, so the grid has no current cell until
         ' the position is set.
@@ -170,6 +172,12 @@ Public Class RowValidatingDataGridView
             If newItem Then MonoField("allowUserToAddRows").SetValue(Me, True)
         End Try
     End Function
+
+    ''' <summary>Leaving the grid ends the edit as EndEdit does, before Mono's own.</summary>
+    Protected Overrides Sub OnLeave(ByVal e As EventArgs)
+        EndEdit()
+        MyBase.OnLeave(e)
+    End Sub
 
     ''' <summary>
     ''' A click ends the edit as EndEdit does, before Mono's own. After a message box, Mono leaves

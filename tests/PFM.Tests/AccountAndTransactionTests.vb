@@ -347,13 +347,15 @@ Public Class AccountAndTransactionTests
         Dim main As PFM.Form1 = StartForm1()
         Dim grid As DataGridView = main.TransactionsDataGridView
         Dim split As DataGridView = main.Budget_transDataGridView
-        grid.CurrentCell = RowOf(grid, 2).Cells("Description")
+        grid.CurrentCell = RowOf(grid, 3).Cells("Description")
         Pump()
         split.Focus()
         split.CurrentCell = split.Rows(split.NewRowIndex).Cells("BudgetTransValue")
         split.BeginEdit(True)
         split.CurrentCell = split.Rows(split.CurrentCell.RowIndex).Cells("BudgetTransDescription")
         Assert.Equal("BudgetTransDescription", split.CurrentCell.OwningColumn.Name)
+        split.BeginEdit(True)
+        grid.Focus()
         grid.CurrentCell = RowOf(grid, 1).Cells("Description")
         Pump()
         PFM.Module1.DoSave()

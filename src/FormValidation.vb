@@ -56,7 +56,7 @@ Public Class RowValidatingDataGridView
         ' Mono adds a row to the list whenever the grid's new row becomes current, as it does when the
         ' list's last row goes; so only a move of the user's own, with the grid focused, goes there.
         ' While Mono binds a list, its last row is a row of the list, not yet the new row.
-        If AllowUserToAddRows AndAlso rowIndex >= 0 AndAlso rowIndex = NewRowIndex AndAlso Not ContainsFocus AndAlso Rows.SharedRow(rowIndex) Is GetType(DataGridView).GetProperty("EditingRow", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Me) Then
+        If AllowUserToAddRows AndAlso rowIndex >= 0 AndAlso rowIndex = NewRowIndex AndAlso Not ContainsFocus AndAlso Rows.SharedRow(rowIndex) Is MonoField("editing_row").GetValue(Me) Then
             MyBase.SetCurrentCellAddressCore(-1, -1, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
             Return False
         End If

@@ -85,18 +85,16 @@ Public Class RowValidatingDataGridView
         End Try
     End Function
 
+    Private Shared Function MonoField(ByVal name As String) As Reflection.FieldInfo
+        Return GetType(DataGridView).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+    End Function
+
     ''' <summary>
     ''' Mono ends the list's new item when an edit of one of its cells ends, and moves on into a
     ''' further new row; it cancels the item on any move from one of its cells. Windows does both
     ''' only when the row is left. So within that row Mono's new row is set aside, and the item is
     ''' ended when its row is left, or cancelled if nothing was entered in it.
     ''' </summary>
-    Private newItemEntered As Boolean
-
-    Private Shared Function MonoField(ByVal name As String) As Reflection.FieldInfo
-        Return GetType(DataGridView).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-    End Function
-
     Private Function InNewItem() As Boolean
         Return CurrentCell IsNot Nothing AndAlso CurrentCell.RowIndex = NewRowIndex AndAlso CBool(MonoField("new_row_editing").GetValue(Me))
     End Function
@@ -106,19 +104,36 @@ Public Class RowValidatingDataGridView
         Dim item As DataRowView = TryCast(source.Current, DataRowView)
         MonoField("new_row_editing").SetValue(Me, False)
         MyBase.SetCurrentCellAddressCore(-1, -1, False, False, False)
-        If item IsNot Nothing AndAlso item.IsNew AndAlso newItemEntered Then
-            source.EndEdit()
-        ElseIf item IsNot Nothing AndAlso item.IsNew Then
-            source.CancelEdit()
-        End If
-        newItemEntered = False
+        If item IsNot Nothing AndAlso item.IsNew Then source.CancelEdit()
+        PrepareNewRow()
+    End Sub
+
+    Private Sub PrepareNewRow()
+        MonoField("new_row_editing").SetValue(Me, False)
         GetType(DataGridView).GetMethod("PrepareEditingRow", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Me, {False, False})
     End Sub
 
     ''' <summary>
+    ''' Mono's Escape in the new row cancels the list's new item, and when that takes the grid's
+    ''' last row it is left with no current cell and fails; so the edit is cancelled and the item
+    ''' dropped as when its row is left, and the new row is made current again.
+    ''' </summary>
+    Protected Overrides Function ProcessDataGridViewKey(ByVal e As KeyEventArgs) As Boolean
+        If e.KeyData <> Keys.Escape OrElse Not IsCurrentCellInEditMode OrElse Not InNewItem() Then Return MyBase.ProcessDataGridViewKey(e)
+        Dim column As Integer = CurrentCell.ColumnIndex
+        MonoField("allowUserToAddRows").SetValue(Me, False)
+        MyBase.CancelEdit()
+        MonoField("allowUserToAddRows").SetValue(Me, True)
+        LeaveNewItem()
+        CurrentCell = Rows(NewRowIndex).Cells(column)
+        Return True
+    End Function
+
+    ''' <summary>
     ''' When the list's new item is ended, the list tells of it as an added item, and Mono adds a
     ''' second row for it, a row with no item in which an entry would be lost; so once Mono has
-    ''' taken the list's news, a row beyond the list's items is taken away.
+    ''' taken the list's news, a row beyond the list's items is taken away. When the new item is taken
+    ''' out of the list, Mono gives the grid no new row again.
     ''' </summary>
     Protected Overrides Sub OnDataBindingComplete(ByVal e As DataGridViewBindingCompleteEventArgs)
         Dim manager As CurrencyManager = CType(BindingContext(DataSource, DataMember), CurrencyManager)
@@ -132,6 +147,8 @@ Public Class RowValidatingDataGridView
         Dim rowsOfItems As Integer = Rows.Count - If(MonoField("editing_row").GetValue(Me) Is Nothing, 0, 1)
         If e.ListChangedType = System.ComponentModel.ListChangedType.ItemAdded AndAlso source IsNot Nothing AndAlso rowsOfItems > source.Count Then
             Rows.GetType().GetMethod("RemoveAtInternal", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Rows, {rowsOfItems - 1})
+        ElseIf e.ListChangedType = System.ComponentModel.ListChangedType.ItemDeleted AndAlso Not CBool(MonoField("new_row_editing").GetValue(Me)) AndAlso MonoField("editing_row").GetValue(Me) Is Nothing Then
+            PrepareNewRow()
         End If
     End Sub
 
@@ -141,7 +158,6 @@ Public Class RowValidatingDataGridView
     ''' one was added, so the grid's rows no longer matched the list. The new row is left first.
     ''' </summary>
     Protected Overrides Sub OnUserAddedRow(ByVal e As DataGridViewRowEventArgs)
-        newItemEntered = False
         MyBase.SetCurrentCellAddressCore(-1, -1, False, False, False)
         MyBase.OnUserAddedRow(e)
     End Sub
@@ -158,18 +174,21 @@ Public Class RowValidatingDataGridView
         If IsCurrentCellInEditMode AndAlso source IsNot Nothing AndAlso source.Position >= 0 AndAlso source.Position < source.Count Then item = TryCast(source.Current, DataRowView)
         If item IsNot Nothing AndAlso item.IsNew Then item = Nothing
         Dim newItem As Boolean = IsCurrentCellInEditMode AndAlso InNewItem()
+        Dim ended As Boolean = False
         If newItem Then MonoField("allowUserToAddRows").SetValue(Me, False)
         Try
             ' Windows reads an empty text back as an empty value; Mono fails on it for an amount,
             ' so an empty cell left empty is left as it was.
             If IsCurrentCellInEditMode AndAlso IsDBNull(CurrentCell.Value) AndAlso EditingControl.Text = "" Then Return CancelEdit()
             If item IsNot Nothing Then item.BeginEdit()
-            Dim ended As Boolean = MyBase.EndEdit()
-            newItemEntered = newItemEntered OrElse (newItem AndAlso ended)
+            ended = MyBase.EndEdit()
             If item IsNot Nothing Then item.EndEdit()
             Return ended
         Finally
             If newItem Then MonoField("allowUserToAddRows").SetValue(Me, True)
+            ' Mono shows the new row empty whatever its item holds; so once a value is in, the row
+            ' is the item's own and a new row is put below it, as Windows does.
+            If newItem AndAlso ended Then PrepareNewRow()
         End Try
     End Function
 

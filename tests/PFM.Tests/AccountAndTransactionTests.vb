@@ -341,6 +341,70 @@ Public Class AccountAndTransactionTests
         Assert.Equal("2:30,3:15,3:5", QueryScalar("SELECT group_concat(link_trans_seq || ':' || value) FROM (SELECT * FROM budget_trans ORDER BY seq)"))
     End Sub
 
+    Private Shared Sub ChooseInTheNewRow(ByVal split As DataGridView, ByVal budget As String)
+        split.CurrentCell = split.Rows(split.NewRowIndex).Cells("BudgetTransDescription")
+        split.BeginEdit(True)
+        Dim budgetList As ComboBox = CType(split.EditingControl, ComboBox)
+        budgetList.SelectedIndex = budgetList.FindStringExact(budget)
+    End Sub
+
+    <Fact>
+    Sub EscapeInTheNewRowDropsTheEntryAndTheNewRowTakesTheNext()
+        FreshDatabase(Banks, Transactions, Budgets)
+        Dim main As PFM.Form1 = StartForm1()
+        Dim grid As DataGridView = main.TransactionsDataGridView
+        Dim split As DataGridView = main.Budget_transDataGridView
+        grid.CurrentCell = RowOf(grid, 3).Cells("Description")
+        Pump()
+        split.Focus()
+        ChooseInTheNewRow(split, "Food")
+        Raise(split, "ProcessDialogKey", Keys.Escape)
+        Assert.Equal(split.NewRowIndex, split.CurrentCell.RowIndex)
+        AllocateInTheNewRow(split, "Food", "5")
+        grid.CurrentCell = RowOf(grid, 2).Cells("Description")
+        Pump()
+        PFM.Module1.DoSave()
+        Assert.Equal("2:30,3:5", QueryScalar("SELECT group_concat(link_trans_seq || ':' || value) FROM (SELECT * FROM budget_trans ORDER BY seq)"))
+    End Sub
+
+    <Fact>
+    Sub ABudgetChosenAndTabbedPastIsShownWithTheUnallocatedAmountAndSaved()
+        FreshDatabase(Banks, Transactions, Budgets)
+        Dim main As PFM.Form1 = StartForm1()
+        Dim grid As DataGridView = main.TransactionsDataGridView
+        Dim split As DataGridView = main.Budget_transDataGridView
+        grid.CurrentCell = RowOf(grid, 3).Cells("Description")
+        Pump()
+        split.Focus()
+        ChooseInTheNewRow(split, "Food")
+        Raise(split, "ProcessDialogKey", Keys.Tab)
+        Assert.Equal("Food", split.Rows(0).Cells("BudgetTransDescription").Value)
+        Assert.Equal(20D, CDec(split.Rows(0).Cells("BudgetTransValue").Value))
+        grid.CurrentCell = RowOf(grid, 1).Cells("Description")
+        Pump()
+        PFM.Module1.DoSave()
+        Assert.Equal("Food", QueryScalar("SELECT budget_desc FROM budget_trans WHERE link_trans_seq = 3 AND value = 20"))
+    End Sub
+
+    <Fact>
+    Sub DeleteAllocationInTheNewRowLeavesANewRow()
+        FreshDatabase(Banks, Transactions, Budgets)
+        Dim main As PFM.Form1 = StartForm1()
+        Dim grid As DataGridView = main.TransactionsDataGridView
+        Dim split As DataGridView = main.Budget_transDataGridView
+        grid.CurrentCell = RowOf(grid, 3).Cells("Description")
+        Pump()
+        split.Focus()
+        ChooseInTheNewRow(split, "Food")
+        main.DeleteAllocationToolStripMenuItem.PerformClick()
+        Assert.Equal(0, split.NewRowIndex)
+        split.CurrentCell = split.Rows(split.NewRowIndex).Cells("BudgetTransDescription")
+        main.DeleteAllocationToolStripMenuItem.PerformClick()
+        Assert.Equal(0, split.NewRowIndex)
+        AllocateInTheNewRow(split, "Food", "5")
+        Assert.Equal(2, split.Rows.Count)
+    End Sub
+
     <Fact>
     Sub AnEmptyAmountLeftEmptyInTheNewRowLetsTheUserMoveOnAndSavesNothing()
         FreshDatabase(Banks, Transactions, Budgets)

@@ -312,25 +312,35 @@ Public Class AccountAndTransactionTests
         GetType(DataGridView).GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {args})
     End Sub
 
-    ''' <summary>Picks a budget in the allocation grid's new row, types the value and presses Enter.</summary>
-    Private Shared Sub AllocateInTheNewRow(ByVal split As DataGridView, ByVal budget As String, ByVal value As String)
+    ''' <summary>Starts the main window on the Fuel transaction, which has no allocation, with its allocation grid focused.</summary>
+    Private Shared Function StartOnFuel() As PFM.Form1
+        FreshDatabase(Banks, Transactions, Budgets)
+        Dim main As PFM.Form1 = StartForm1()
+        main.TransactionsDataGridView.CurrentCell = RowOf(main.TransactionsDataGridView, 3).Cells("Description")
+        Pump()
+        main.Budget_transDataGridView.Focus()
+        Return main
+    End Function
+
+    Private Shared Sub ChooseInTheNewRow(ByVal split As DataGridView, ByVal budget As String)
         split.CurrentCell = split.Rows(split.NewRowIndex).Cells("BudgetTransDescription")
         split.BeginEdit(True)
         Dim budgetList As ComboBox = CType(split.EditingControl, ComboBox)
         budgetList.SelectedIndex = budgetList.FindStringExact(budget)
+    End Sub
+
+    ''' <summary>Picks a budget in the allocation grid's new row, types the value and presses Enter.</summary>
+    Private Shared Sub AllocateInTheNewRow(ByVal split As DataGridView, ByVal budget As String, ByVal value As String)
+        ChooseInTheNewRow(split, budget)
         TypeInto(split, split.Rows(split.CurrentCell.RowIndex).Cells("BudgetTransValue"), value)
         Raise(split, "ProcessDialogKey", Keys.Return)
     End Sub
 
     <Fact>
     Sub AllocationsCommittedWithEnterAreSavedAfterAnotherTransactionIsChosen()
-        FreshDatabase(Banks, Transactions, Budgets)
-        Dim main As PFM.Form1 = StartForm1()
+        Dim main As PFM.Form1 = StartOnFuel()
         Dim grid As DataGridView = main.TransactionsDataGridView
         Dim split As DataGridView = main.Budget_transDataGridView
-        grid.CurrentCell = RowOf(grid, 3).Cells("Description")
-        Pump()
-        split.Focus()
         AllocateInTheNewRow(split, "Food", "15")
         Assert.Equal(split.NewRowIndex, split.CurrentCell.RowIndex)
         AllocateInTheNewRow(split, "Food", "5")
@@ -341,22 +351,11 @@ Public Class AccountAndTransactionTests
         Assert.Equal("2:30,3:15,3:5", QueryScalar("SELECT group_concat(link_trans_seq || ':' || value) FROM (SELECT * FROM budget_trans ORDER BY seq)"))
     End Sub
 
-    Private Shared Sub ChooseInTheNewRow(ByVal split As DataGridView, ByVal budget As String)
-        split.CurrentCell = split.Rows(split.NewRowIndex).Cells("BudgetTransDescription")
-        split.BeginEdit(True)
-        Dim budgetList As ComboBox = CType(split.EditingControl, ComboBox)
-        budgetList.SelectedIndex = budgetList.FindStringExact(budget)
-    End Sub
-
     <Fact>
     Sub EscapeInTheNewRowDropsTheEntryAndTheNewRowTakesTheNext()
-        FreshDatabase(Banks, Transactions, Budgets)
-        Dim main As PFM.Form1 = StartForm1()
+        Dim main As PFM.Form1 = StartOnFuel()
         Dim grid As DataGridView = main.TransactionsDataGridView
         Dim split As DataGridView = main.Budget_transDataGridView
-        grid.CurrentCell = RowOf(grid, 3).Cells("Description")
-        Pump()
-        split.Focus()
         ChooseInTheNewRow(split, "Food")
         Raise(split, "ProcessDialogKey", Keys.Escape)
         Assert.Equal(split.NewRowIndex, split.CurrentCell.RowIndex)
@@ -369,13 +368,9 @@ Public Class AccountAndTransactionTests
 
     <Fact>
     Sub ABudgetChosenAndTabbedPastIsShownWithTheUnallocatedAmountAndSaved()
-        FreshDatabase(Banks, Transactions, Budgets)
-        Dim main As PFM.Form1 = StartForm1()
+        Dim main As PFM.Form1 = StartOnFuel()
         Dim grid As DataGridView = main.TransactionsDataGridView
         Dim split As DataGridView = main.Budget_transDataGridView
-        grid.CurrentCell = RowOf(grid, 3).Cells("Description")
-        Pump()
-        split.Focus()
         ChooseInTheNewRow(split, "Food")
         Raise(split, "ProcessDialogKey", Keys.Tab)
         Assert.Equal("Food", split.Rows(0).Cells("BudgetTransDescription").Value)
@@ -388,13 +383,8 @@ Public Class AccountAndTransactionTests
 
     <Fact>
     Sub DeleteAllocationInTheNewRowLeavesANewRow()
-        FreshDatabase(Banks, Transactions, Budgets)
-        Dim main As PFM.Form1 = StartForm1()
-        Dim grid As DataGridView = main.TransactionsDataGridView
+        Dim main As PFM.Form1 = StartOnFuel()
         Dim split As DataGridView = main.Budget_transDataGridView
-        grid.CurrentCell = RowOf(grid, 3).Cells("Description")
-        Pump()
-        split.Focus()
         ChooseInTheNewRow(split, "Food")
         main.DeleteAllocationToolStripMenuItem.PerformClick()
         Assert.Equal(0, split.NewRowIndex)
@@ -407,13 +397,9 @@ Public Class AccountAndTransactionTests
 
     <Fact>
     Sub AnEmptyAmountLeftEmptyInTheNewRowLetsTheUserMoveOnAndSavesNothing()
-        FreshDatabase(Banks, Transactions, Budgets)
-        Dim main As PFM.Form1 = StartForm1()
+        Dim main As PFM.Form1 = StartOnFuel()
         Dim grid As DataGridView = main.TransactionsDataGridView
         Dim split As DataGridView = main.Budget_transDataGridView
-        grid.CurrentCell = RowOf(grid, 3).Cells("Description")
-        Pump()
-        split.Focus()
         split.CurrentCell = split.Rows(split.NewRowIndex).Cells("BudgetTransValue")
         split.BeginEdit(True)
         split.CurrentCell = split.Rows(split.CurrentCell.RowIndex).Cells("BudgetTransDescription")

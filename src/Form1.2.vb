@@ -93,7 +93,7 @@ Partial Public Class Form1
                 256)
 
         'Added to stop error opening database if connection string is set to null.
-        If myconnection = "" Then
+        If myconnection = "data source=" & AppDomain.CurrentDomain.BaseDirectory Then
             MsgBox("Error opening database, connection string null." & vbCrLf & vbCrLf & _
                    "To fix, delete any folders beginning with 'PFM' on this path:" & vbCrLf & vbCrLf & _
                    "Windows XP: 'C:\Documents and Settings\XXX\Local Settings\Application Data\DalnoTec'" & vbCrLf & vbCrLf & _
@@ -145,7 +145,7 @@ Partial Public Class Form1
         index2 = PasswordBindingSource.Find("passwordON", "true")
         If index2 > -1 Then
             PasswordBindingSource.Position = index2
-            strPassword = PasswordBindingSource.Item(0).item("password").ToString()
+            strPassword = PasswordBindingSource.Item(index2).item("password").ToString()
             login.ShowDialog()
             login.Dispose() ' Mono fails to finalize a dialog left undisposed.
             If pleaseExit Then

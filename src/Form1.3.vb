@@ -43,7 +43,7 @@ Partial Public Class Form1
                 ' The both-columns check runs only when Debit holds a non-zero value.
                 If IsDBNull(myDebitCell.Value) = False Then
                     If myDebitCell.Value <> 0.0 Then
-                        If myCreditCell.Value <> 0.0 Then
+                        If IsDBNull(myCreditCell.Value) = False AndAlso myCreditCell.Value <> 0.0 Then
                             MessageBox.Show("You have values in both the DEBIT and CREDIT fields!", "Row Transaction validation error...", MessageBoxButtons.OK)
                             e.Cancel = True
                         End If
@@ -355,12 +355,13 @@ delincollection:
         ' selected.
         Dim i As Integer = AccountBindingSource.Find("bankname", AccountName)
         AccountBindingSource.Position = i
-        ' Errors from EndEdit or the database update are discarded, and the new row stays in the
+        ' An error from EndEdit or the database update is shown, and the new row stays in the
         ' dataset.
         Try
             AccountBindingSource.EndEdit()
             AccountTableAdapter.Update(Money_dataDataSet.account)
         Catch ex As Exception
+            MessageBox.Show("An error has occured saving account table." & ex.Message, "Account save error...", MessageBoxButtons.OK)
         End Try
 
     End Sub
@@ -385,9 +386,8 @@ delincollection:
             ''''delete all associated transactions'''''''''''''''''''''''''
             tempDataView = New DataView(Money_dataDataSet.transactions)
             tempDataView.RowStateFilter = DataViewRowState.CurrentRows
-            ' Names added through ToolStripButton4 cannot contain a single quote, which keeps this
-            ' literal intact.
-            tempDataView.RowFilter = "account = '" & temppayee & "'"
+            ' Single quotes are doubled, since an imported account name may hold one.
+            tempDataView.RowFilter = "account = '" & temppayee.Replace("'", "''") & "'"
             If tempDataView.Count > 0 Then
                 ' Each transaction's linked splits are deleted before the transaction itself.
                 ' After that the account's standing orders are removed, and then the account row.
@@ -406,7 +406,7 @@ delincollection:
 
             tempDataView = New DataView(Money_dataDataSet.sorder)
             tempDataView.RowStateFilter = DataViewRowState.CurrentRows
-            tempDataView.RowFilter = "soaccount = '" & temppayee & "'"
+            tempDataView.RowFilter = "soaccount = '" & temppayee.Replace("'", "''") & "'"
             If tempDataView.Count > 0 Then
                 For Each drv As DataRowView In tempDataView
                     drv.Delete()
@@ -415,7 +415,7 @@ delincollection:
 
             tempDataView = New DataView(Money_dataDataSet.account)
             tempDataView.RowStateFilter = DataViewRowState.CurrentRows
-            tempDataView.RowFilter = "bankname = '" & temppayee & "'"
+            tempDataView.RowFilter = "bankname = '" & temppayee.Replace("'", "''") & "'"
             If tempDataView.Count > 0 Then
                 For Each drv As DataRowView In tempDataView
                     drv.Delete()
@@ -467,21 +467,21 @@ delincollection:
 SearchAgain:
         For Mycounter = Mycounter To TransactionsDataGridView.Rows.Count - 1
             If valid Then
-                ValueToCheck = TransactionsDataGridView("Debit", Mycounter).Value
+                ValueToCheck = Convert.ToString(TransactionsDataGridView("Debit", Mycounter).Value)
                 If Format(ValueToCheck, "Currency") = Format(TextBox4.Text, "Currency") Then
                     Match = True
                     Ctrl = "Debit"
                     Exit For
                 End If
 
-                ValueToCheck = TransactionsDataGridView("Credit", Mycounter).Value
+                ValueToCheck = Convert.ToString(TransactionsDataGridView("Credit", Mycounter).Value)
                 If Format(ValueToCheck, "Currency") = Format(TextBox4.Text, "Currency") Then
                     Match = True
                     Ctrl = "Credit"
                     Exit For
                 End If
 
-                ValueToCheck = TransactionsDataGridView("Balance", Mycounter).Value
+                ValueToCheck = Convert.ToString(TransactionsDataGridView("Balance", Mycounter).Value)
                 If Format(ValueToCheck, "Currency") = Format(TextBox4.Text, "Currency") Then
                     Match = True
                     Ctrl = "Balance"
@@ -490,7 +490,7 @@ SearchAgain:
             End If
             If valid = False Then
                 'search for description
-                ValueToCheck = TransactionsDataGridView("Description", Mycounter).Value
+                ValueToCheck = Convert.ToString(TransactionsDataGridView("Description", Mycounter).Value)
                 ' The search text is used inside a Like pattern, so any ?, # or [ ] it contains
                 ' act as pattern characters. The search ignores case because both sides are
                 ' lowered.

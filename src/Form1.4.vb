@@ -105,9 +105,8 @@ Partial Public Class Form1
 
 
         If SorderDataGridView.Columns(e.ColumnIndex).Name = "PaymentCredit" Then  'credit value entered -> A monetary credit to the account
-            ' Only entries that parse as whole numbers reach the negative check. Entries with
-            ' decimals pass through here unchanged.
-            If (Not IsDBNull(e.FormattedValue)) And (Not e.FormattedValue.ToString() = "") And Integer.TryParse(e.FormattedValue.ToString(), Nothing) Then
+            ' Only entries that parse as numbers reach the negative check.
+            If (Not IsDBNull(e.FormattedValue)) And (Not e.FormattedValue.ToString() = "") And Decimal.TryParse(e.FormattedValue.ToString(), Nothing) Then
                 If e.FormattedValue < 0 Then
                     MessageBox.Show("Payment Credit cannnot be negative!", "Payment Credit cell validation error...", MessageBoxButtons.OK)
                     e.Cancel = True
@@ -117,7 +116,7 @@ Partial Public Class Form1
         End If
 
         If SorderDataGridView.Columns(e.ColumnIndex).Name = "PaymentDebit" Then  'debit value entered -> A monetary debit from the account
-            If (Not IsDBNull(e.FormattedValue)) And (Not e.FormattedValue.ToString() = "") And Integer.TryParse(e.FormattedValue.ToString(), Nothing) Then
+            If (Not IsDBNull(e.FormattedValue)) And (Not e.FormattedValue.ToString() = "") And Decimal.TryParse(e.FormattedValue.ToString(), Nothing) Then
                 If e.FormattedValue < 0 Then
                     MessageBox.Show("Payment Debit cannnot be negative!" & vbCrLf & vbCrLf & _
                                     "Values entered in Debit fields are treated as negatives automatically.", "Payment Debit cell validation error...", MessageBoxButtons.OK)

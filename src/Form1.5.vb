@@ -40,20 +40,15 @@ Partial Public Class Form1
             inflationValue = InputBox("Enter inflation rate (ie 5): ", "Inflation %...", "")
             ' InputBox returns "" on Cancel, so the grid is left unchanged.
             If inflationValue = Nothing Or IsDBNull(inflationValue) Or inflationValue = "" Then Exit Sub
-            ' Delete budget and new budget are disabled while forecasting, so rows cannot be added
-            ' or removed once the forecast values have been filled.
-            ToolStripButton18.Enabled = False
-            ToolStripButton19.Enabled = False
-            ' Sorting is turned off while the forecast columns show, because their values are
-            ' written once by row position and are not recomputed after a re-sort.
-            BudgetDataGridView.Columns("DataGridViewCheckBoxColumn1").SortMode = DataGridViewColumnSortMode.NotSortable
-            BudgetDataGridView.Columns("budgetdescription").SortMode = DataGridViewColumnSortMode.NotSortable
-            BudgetDataGridView.Columns("amount").SortMode = DataGridViewColumnSortMode.NotSortable
             Dim sc As String = "%"
             Dim i As Integer
             ' TrimEnd only strips trailing % characters, so "5%" becomes "5" while "%5" is left as
             ' it is.
             inflationValue = inflationValue.TrimEnd(CType(sc, Char())) ' remove any % char
+            If Not IsNumeric(inflationValue) Then
+                MsgBox("Enter the inflation rate as a number (ie 5).", MsgBoxStyle.Information, "Inflation %...")
+                Exit Sub
+            End If
             ' The rate is turned into a multiplier and stored back in the same String, for example
             ' "5" gives (5 + 100) / 100 = 1.05, which is used as a number in the loop below.
             inflationValue = ((CDbl(inflationValue) + 100) / 100)
@@ -99,6 +94,19 @@ Partial Public Class Form1
                 ' Days from the earliest to the latest transaction of the default account, for
                 ' example 1 Jan to 31 Dec gives 364.
                 days = DateDiff(DateInterval.Day, d2, d1)
+                If days = 0 Then
+                    MsgBox("Budget forcasting uses the default bank account first and last dates to get averages on all transactions.", MsgBoxStyle.Information, "Default account transactions on one date...")
+                    Exit Sub
+                End If
+                ' Delete budget and new budget are disabled while forecasting, so rows cannot be
+                ' added or removed once the forecast values have been filled.
+                ToolStripButton18.Enabled = False
+                ToolStripButton19.Enabled = False
+                ' Sorting is turned off while the forecast columns show, because their values are
+                ' written once by row position and are not recomputed after a re-sort.
+                BudgetDataGridView.Columns("DataGridViewCheckBoxColumn1").SortMode = DataGridViewColumnSortMode.NotSortable
+                BudgetDataGridView.Columns("budgetdescription").SortMode = DataGridViewColumnSortMode.NotSortable
+                BudgetDataGridView.Columns("amount").SortMode = DataGridViewColumnSortMode.NotSortable
                 ' The taller header makes room for the long forecast column titles. Closing sets
                 ' it back to 46.
                 BudgetDataGridView.ColumnHeadersHeight = 80
@@ -191,7 +199,7 @@ Partial Public Class Form1
     Private Sub BudgetDataGridView_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles BudgetDataGridView.CellClick
         ' Index 6 is the "update" button column from the forecaster layout. Clicking it copies the
         ' inflation adjusted value into the budget amount for that row.
-        If e.ColumnIndex = 6 Then
+        If e.ColumnIndex = 6 AndAlso e.RowIndex > -1 Then
             BudgetDataGridView.Item("amount", e.RowIndex).Value = BudgetDataGridView.Item("InflationAdjustedTransValueColumn", e.RowIndex).Value
         End If
     End Sub
@@ -416,7 +424,7 @@ AA:
     End Sub
 
     Private Sub Budget_transDataGridView_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Budget_transDataGridView.MouseDown
-        If e.Button = MouseButtons.Right Then
+        If e.Button = MouseButtons.Right AndAlso Budget_transDataGridView.CurrentCell IsNot Nothing Then
             If Budget_transDataGridView.CurrentCell.ColumnIndex = 3 Then
                 GetCalculator("budgetfield")
             End If
@@ -424,7 +432,7 @@ AA:
     End Sub
 
     Private Sub TransactionsDataGridView_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TransactionsDataGridView.MouseDown
-        If e.Button = MouseButtons.Right Then
+        If e.Button = MouseButtons.Right AndAlso TransactionsDataGridView.CurrentCell IsNot Nothing Then
             If TransactionsDataGridView.CurrentCell.ColumnIndex = 2 Then
                 GetCalculator("creditfield")
             End If
@@ -436,7 +444,7 @@ AA:
 
     Private Sub SorderDataGridView_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SorderDataGridView.MouseDown
         Dim currentmouseposition As Point = Me.PointToClient(Control.MousePosition)
-        If e.Button = MouseButtons.Right Then
+        If e.Button = MouseButtons.Right AndAlso SorderDataGridView.CurrentCell IsNot Nothing Then
             If SorderDataGridView.CurrentCell.ColumnIndex = 2 Then
                 GetCalculator("paymentcreditfield")
             End If

@@ -155,7 +155,7 @@ Partial Class Form2
         '
         'HelpProvider1
         '
-        Me.HelpProvider1.HelpNamespace = "C:\Program Files\Microsoft Visual Studio 8\Common7\IDE\PFM_Help.chm"
+        Me.HelpProvider1.HelpNamespace = System.AppDomain.CurrentDomain.BaseDirectory & "PFM_Help.chm"
         '
         'Form2
         '

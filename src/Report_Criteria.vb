@@ -24,8 +24,8 @@ Public Class Report_Criteria
         End If
         ReDim SelectAccountArray(CheckedListBox1.CheckedItems.Count - 1)
         CheckedListBox1.CheckedItems.CopyTo(SelectAccountArray, 0)
-        reportcriteriaStartdate = If(DateTimePicker1.Checked, DateTimePicker1.Value.Date, CDate("01/01/1753"))
-        reportcriteriaEnddate = If(DateTimePicker2.Checked, DateTimePicker2.Value.Date, CDate("31/12/9998"))
+        reportcriteriaStartdate = If(DateTimePicker1.Checked, DateTimePicker1.Value.Date, #1/1/1753#)
+        reportcriteriaEnddate = If(DateTimePicker2.Checked, DateTimePicker2.Value.Date, #12/31/9998#)
         reportcriteriaCheckorCurrent = CheckBox1.Checked
         reportcriteriaChecked = CheckBox2.Checked
         DoReport(ReportNameSelected, SelectAccountArray, reportcriteriaCheckorCurrent, reportcriteriaChecked, reportcriteriaStartdate, reportcriteriaEnddate)

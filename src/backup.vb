@@ -52,7 +52,7 @@ Public Class backup
                 SearchIndex = Form1.PasswordBindingSource.Find("passwordON", "true")
                 If SearchIndex > -1 Then
                     Form1.PasswordBindingSource.Position = SearchIndex
-                    strPassword = Form1.PasswordBindingSource.Item(0).item("password").ToString()
+                    strPassword = Form1.PasswordBindingSource.Item(SearchIndex).item("password").ToString()
                     login.ShowDialog()
                     login.Dispose() ' Mono fails to finalize a dialog left undisposed.
                     ' If pleaseExit is set after the login dialog, the window closes before any
@@ -103,9 +103,9 @@ Public Class backup
         If FileDialog1.FileName = "" Then
             Exit Sub
         End If
-        ' Only the live file in the application folder is protected. This is a plain string
-        ' comparison of the two full paths.
-        If FileDialog1.FileName = AppDomain.CurrentDomain.BaseDirectory + "money_data2.sdf" Then
+        ' Only the live file in the application folder is protected. The two full paths are
+        ' compared ignoring case, as Windows names files.
+        If String.Compare(System.IO.Path.GetFullPath(FileDialog1.FileName), AppDomain.CurrentDomain.BaseDirectory + "money_data2.sdf", True) = 0 Then
         MessageBox.Show("You must not delete PFM's database, only copies!", "Database Delete canceled...", MessageBoxButtons.OK)
             Exit Sub
         End If

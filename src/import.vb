@@ -132,6 +132,7 @@ Public Class import
                     ' anything is deleted.
                     If pleaseExit = True Then
                         pda.Dispose()
+                        myconnectionsqlite.Close()
                         Me.Close()
                         Exit Sub
                     End If
@@ -143,6 +144,7 @@ Public Class import
                 ' An old file with no password table also ends up here, because Fill fails on the
                 ' missing table, so nothing is deleted.
                 MsgBox("An error has occured while checking for a password in the old database.", MsgBoxStyle.Information, "Error...")
+                myconnectionsqlite.Close()
                 Exit Sub
             End Try
 

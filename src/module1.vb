@@ -300,8 +300,8 @@ skipbud:
             MyTransactionNextSeq = mydv(0).Row("seq") + 1
         End If
         mydv.Dispose()
-        'if MyTransactionNextSeq < Highest Deleted number then go past it!
-        If MyTransactionNextSeq < highestdeletedseq Then
+        'if MyTransactionNextSeq is not past the Highest Deleted number then go past it!
+        If MyTransactionNextSeq <= highestdeletedseq Then
             MyTransactionNextSeq = highestdeletedseq + 1
         End If
     End Sub
@@ -386,7 +386,7 @@ skipbud:
             periodend.Label6.Text = "Deleting Checked transactions..."
             My.Application.DoEvents()
             trans_table = New DataView(Form1.Money_dataDataSet.Tables("transactions"))
-            trans_table.RowFilter = "account = '" & Found_Account.Item("bankname") & "'"
+            trans_table.RowFilter = "account = '" & Found_Account.Item("bankname").Replace("'", "''") & "'"
             trans_table.Sort = "date, seq"
             If trans_table.Count < 2 Then Continue For 'if all gone. EmptyDB function deletes banks..(and passwords)
             Dim i As Integer = 0
@@ -442,7 +442,7 @@ skipbud:
             Dim newtrans_row As DataRow
             Dim trans_table1 As DataView
             trans_table1 = New DataView(Form1.Money_dataDataSet.Tables("transactions"))
-            trans_table1.RowFilter = "account = '" & Found_Obj.Item("bankname") & "'"
+            trans_table1.RowFilter = "account = '" & Found_Obj.Item("bankname").Replace("'", "''") & "'"
             trans_table1.Sort = "date, seq"
             If trans_table1.Count = 0 Then Continue For
             newtrans_row = Form1.Money_dataDataSet.Tables("transactions").NewRow
@@ -473,7 +473,7 @@ skipbud:
         Dim LastWasUnTicked As Boolean
         Dim trans_table As DataView
         trans_table = New DataView(Form1.Money_dataDataSet.Tables("transactions"))
-        trans_table.RowFilter = "account = '" & Check_Bankname & "'"
+        trans_table.RowFilter = "account = '" & Check_Bankname.Replace("'", "''") & "'"
         trans_table.Sort = "date, seq"
         If trans_table.Count = 0 Then Exit Sub
         Dim i As Integer = 0
@@ -500,12 +500,12 @@ skipbud:
     Private Sub Check4AllChecked(ByVal bank As String)
         Dim trans_table1 As DataView
         trans_table1 = New DataView(Form1.Money_dataDataSet.Tables("transactions"))
-        trans_table1.RowFilter = "account = '" & bank & "'"
+        trans_table1.RowFilter = "account = '" & bank.Replace("'", "''") & "'"
         Dim trans_table As DataView
         If trans_table1.Count = 0 Then
         Else
             trans_table = New DataView(Form1.Money_dataDataSet.Tables("transactions"))
-            trans_table.RowFilter = "account = '" & bank & "' and checked = 'true'"
+            trans_table.RowFilter = "account = '" & bank.Replace("'", "''") & "' and checked = 'true'"
             trans_table.Sort = "account, date desc, seq desc"
             If trans_table.Count = trans_table1.Count Then
                 'if all are checked uncheck the last one just to ensure the database is never completely empty.
@@ -588,12 +588,12 @@ skipbud:
 
             Dim BeginDateText As String = ""
             Dim EndDateText As String = ""
-            If BeginDate = CDate("01/01/1753") Then
+            If BeginDate = #1/1/1753# Then
                 BeginDateText = "Lower bounds"
             Else
                 BeginDateText = BeginDate
             End If
-            If EndDate = CDate("31/12/9998") Then
+            If EndDate = #12/31/9998# Then
                 EndDateText = "Upper bounds"
             Else
                 EndDateText = EndDate
@@ -779,12 +779,12 @@ skipbud:
 
             Dim BeginDateText As String = ""
             Dim EndDateText As String = ""
-            If BeginDate = CDate("01/01/1753") Then
+            If BeginDate = #1/1/1753# Then
                 BeginDateText = "Lower bounds"
             Else
                 BeginDateText = BeginDate
             End If
-            If EndDate = CDate("31/12/9998") Then
+            If EndDate = #12/31/9998# Then
                 EndDateText = "Upper bounds"
             Else
                 EndDateText = EndDate
@@ -833,12 +833,12 @@ skipbud:
 
             Dim BeginDateText As String = ""
             Dim EndDateText As String = ""
-            If BeginDate = CDate("01/01/1753") Then
+            If BeginDate = #1/1/1753# Then
                 BeginDateText = "Lower bounds"
             Else
                 BeginDateText = BeginDate
             End If
-            If EndDate = CDate("31/12/9998") Then
+            If EndDate = #12/31/9998# Then
                 EndDateText = "Upper bounds"
             Else
                 EndDateText = EndDate
@@ -918,12 +918,12 @@ skipbud:
 
             Dim BeginDateText As String = ""
             Dim EndDateText As String = ""
-            If BeginDate = CDate("01/01/1753") Then
+            If BeginDate = #1/1/1753# Then
                 BeginDateText = "Lower bounds"
             Else
                 BeginDateText = BeginDate
             End If
-            If EndDate = CDate("31/12/9998") Then
+            If EndDate = #12/31/9998# Then
                 EndDateText = "Upper bounds"
             Else
                 EndDateText = EndDate

@@ -16,7 +16,7 @@ Public Class prefs
         pRows = Form1.PasswordBindingSource.Find("passwordON", "true")
         If pRows > -1 Then
             Form1.PasswordBindingSource.Position = pRows
-            strPassword = Form1.PasswordBindingSource(0).item("password").ToString
+            strPassword = Form1.PasswordBindingSource(pRows).item("password").ToString
         End If
 
         ' The row takes the tick and the password only when Set accepts them (Button1_Click), so
@@ -61,7 +61,7 @@ Public Class prefs
         End If
         FBD1.Description = "Choose backup path"
         FBD1.ShowDialog()
-        If FBD1.SelectedPath = "" Then Exit Sub
+        If FBD1.SelectedPath = "" Then FBD1.Dispose() : Exit Sub
         TextBox2.Text = FBD1.SelectedPath
         My.Settings.BackupPath = FBD1.SelectedPath
         My.Settings.Save()
@@ -246,7 +246,7 @@ Public Class prefs
             result = result + 2
         End If
 
-        If Regex.IsMatch(sPW, "[!,@,#,$,%,^,&,*,?,_,~,-,/""]") Then 'special 
+        If Regex.IsMatch(sPW, "[!,@,#,$,%,^,&,*,?,_,~,\-,/""]") Then 'special 
             result = result + 2
         End If
         SmoothProgressBar1.Value = result

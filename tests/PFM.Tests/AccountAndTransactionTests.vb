@@ -84,7 +84,7 @@ Public Class AccountAndTransactionTests
 
     <Fact>
     Sub FindWrapsRoundToADescriptionAndRefusesNothing()
-        FreshDatabase(Banks, Transactions)
+        FreshDatabase(Banks, Transactions, "INSERT INTO transactions VALUES (4, NULL, 5, '2026-12-04 00:00:00', 0, 'Bus', 'Bank A', 945);")
         Dim main As PFM.Form1 = StartForm1()
         SelectOnly(main, 2)
         main.TextBox4.Text = "sal"
@@ -150,6 +150,37 @@ Public Class AccountAndTransactionTests
         Assert.Equal(100D / 182 * 365, CDec(grid.Item(4, 0).Value))
         Assert.Equal(Math.Round(100D / 182 * 365 * 1.05D, 2), Math.Round(CDec(grid.Item(5, 0).Value), 2))
         Assert.False(main.ToolStripButton19.Enabled)
+    End Sub
+
+    <Fact>
+    Sub TheForecasterWithNoDefaultAccountOneDateOrNoRateLeavesTheBudgetsAsTheyWere()
+        FreshDatabase("INSERT INTO account (seq, bankname, [default], interestonoff, interestpercent) VALUES (1, 'Bank A', 0, 0, 0);",
+                      "INSERT INTO transactions VALUES (1, 0, 50, '2026-01-01 00:00:00', 0, 'Shop', 'Bank A', -50);", "INSERT INTO budget VALUES (1, 'Food', 100, 1);")
+        Dim main As PFM.Form1 = StartForm1()
+        For Each answer As String In {"5", "five"}
+            Using answers As New DialogAnswers(answer, DialogResult.OK)
+                main.ToolStripButton12.PerformClick()
+                Assert.Equal(2, answers.Captions.Count)
+            End Using
+            Assert.True(main.ToolStripButton19.Enabled)
+            Assert.Equal(DataGridViewColumnSortMode.Automatic, main.BudgetDataGridView.Columns("amount").SortMode)
+            main.Money_dataDataSet.account.Rows(0)("default") = True
+        Next
+        Using answers As New DialogAnswers("5", DialogResult.OK)
+            main.ToolStripButton12.PerformClick()
+            Assert.Equal("Default account transactions on one date...", answers.Captions.Last())
+        End Using
+        Assert.True(main.ToolStripButton18.Enabled)
+    End Sub
+
+    <Fact>
+    Sub ARightClickOnAGridWithNoCurrentCellDoesNothing()
+        FreshDatabase(Banks)
+        Dim main As PFM.Form1 = StartForm1()
+        For Each grid As DataGridView In {main.TransactionsDataGridView, main.Budget_transDataGridView, main.SorderDataGridView}
+            Raise(grid, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+            Assert.Null(grid.CurrentCell)
+        Next
     End Sub
     <Fact>
     Sub DefaultAccountIsTheOnlyOneTickedAndGoToDefaultFindsIt()

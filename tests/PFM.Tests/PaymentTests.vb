@@ -129,18 +129,46 @@ Public Class PaymentTests
         Assert.Equal(4, main.Money_dataDataSet.transactions.Select().Length)
     End Sub
     <Fact>
+    Sub AnAccountNameWithAnApostropheGoesThroughPeriodEndAndDelete()
+        FreshDatabase("INSERT INTO account (seq, bankname, [default], interestonoff, interestpercent) VALUES (1, 'Bob''s Bank', 1, 0, 0);",
+                      "INSERT INTO transactions VALUES (1, 1000, 0, '2026-12-01 00:00:00', 1, 'Salary', 'Bob''s Bank', 1000), (2, 0, 20, '2026-12-03 00:00:00', 0, 'Fuel', 'Bob''s Bank', 980);")
+        Dim main As PFM.Form1 = StartForm1()
+        main.PeriodEndToolStripMenuItem.PerformClick()
+        Pump()
+        Forms.periodend.BanknameComboBox.Text = "Bob's Bank"
+        Using answers As New DialogAnswers(DialogResult.OK)
+            Forms.periodend.Button1.PerformClick()
+        End Using
+        Assert.Equal({"Opening Balance (Period End)", "Fuel"}, main.Money_dataDataSet.transactions.Select("", "date").Select(Function(r) CStr(r("description"))))
+        Forms.periodend.Close()
+        Using answers As New DialogAnswers(DialogResult.Yes)
+            main.ToolStripButton5.PerformClick()
+        End Using
+        Assert.Equal(0L, QueryScalar("SELECT count(*) FROM transactions"))
+        Assert.Equal(0L, QueryScalar("SELECT count(*) FROM account"))
+    End Sub
+
+    <Fact>
     Sub NegativePaymentAmountIsRefusedAndALongDescriptionMarked()
         FreshDatabase(Banks, Payment(1, "Rent", "Monthly", "2026-01-15", "2027-01-15"))
         Dim main As PFM.Form1 = StartForm1()
         Dim grid As DataGridView = main.SorderDataGridView
         grid.CurrentCell = grid.Rows(0).Cells("PaymentDebit")
         grid.BeginEdit(True)
-        grid.EditingControl.Text = "-5"
+        grid.EditingControl.Text = "-5.25"
         Using answers As New DialogAnswers()
             grid.CurrentCell = grid.Rows(0).Cells("PaymentDescription")
             Assert.Equal({"Payment Debit cell validation error..."}, answers.Captions)
         End Using
         grid.EditingControl.Text = "10"
+        grid.CurrentCell = grid.Rows(0).Cells("PaymentCredit")
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = "-5.50"
+        Using answers As New DialogAnswers()
+            grid.CurrentCell = grid.Rows(0).Cells("PaymentDescription")
+            Assert.Equal({"Payment Credit cell validation error..."}, answers.Captions)
+        End Using
+        grid.EditingControl.Text = "0"
         grid.CurrentCell = grid.Rows(0).Cells("PaymentDescription")
         grid.BeginEdit(True)
         grid.EditingControl.Text = New String("x"c, 51)

@@ -64,5 +64,13 @@ Public Class ReportTests
         Dim main As PFM.Form1 = StartForm1()
         RunReport(main, "Transactions by Budget", {"Bank A", "Cash Tin"}, Nothing, Nothing)
         Assert.Contains("Accounts: Bank A, Cash Tin.", main.CrystalReportViewer1.PageText)
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Try
+            RunReport(main, "Transactions", {"Bank A"}, Nothing, Nothing)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        Assert.Contains("{transactions.date}<=#9998,12,31# AND {transactions.date}>=#1753,01,01#", main.CrystalReportViewer1.SelectionFormula)
     End Sub
 End Class

@@ -124,6 +124,12 @@ Public Class PreferencesTests
             Forms.backup.Button2.PerformClick()
             Assert.Equal("Database Delete canceled...", answers.Captions.Last())
         End Using
+        main.BackupPFMDataToolStripMenuItem.PerformClick()
+        Pump()
+        Using answers As New DialogAnswers(Path.Combine(folder, "..", "money_data2.sdf"), DialogResult.OK)
+            Forms.backup.Button2.PerformClick()
+            Assert.Equal("Database Delete canceled...", answers.Captions.Last())
+        End Using
         Assert.True(File.Exists(DatabaseFile))
     End Sub
 End Class

@@ -153,22 +153,16 @@ Public Class PaymentTests
         FreshDatabase(Banks, Payment(1, "Rent", "Monthly", "2026-01-15", "2027-01-15"))
         Dim main As PFM.Form1 = StartForm1()
         Dim grid As DataGridView = main.SorderDataGridView
-        grid.CurrentCell = grid.Rows(0).Cells("PaymentDebit")
-        grid.BeginEdit(True)
-        grid.EditingControl.Text = "-5.25"
-        Using answers As New DialogAnswers()
-            grid.CurrentCell = grid.Rows(0).Cells("PaymentDescription")
-            Assert.Equal({"Payment Debit cell validation error..."}, answers.Captions)
-        End Using
-        grid.EditingControl.Text = "10"
-        grid.CurrentCell = grid.Rows(0).Cells("PaymentCredit")
-        grid.BeginEdit(True)
-        grid.EditingControl.Text = "-5.50"
-        Using answers As New DialogAnswers()
-            grid.CurrentCell = grid.Rows(0).Cells("PaymentDescription")
-            Assert.Equal({"Payment Credit cell validation error..."}, answers.Captions)
-        End Using
-        grid.EditingControl.Text = "0"
+        For Each amount As String In {"Debit", "Credit"}
+            grid.CurrentCell = grid.Rows(0).Cells("Payment" & amount)
+            grid.BeginEdit(True)
+            grid.EditingControl.Text = "-5.25"
+            Using answers As New DialogAnswers()
+                grid.CurrentCell = grid.Rows(0).Cells("PaymentDescription")
+                Assert.Equal({"Payment " & amount & " cell validation error..."}, answers.Captions)
+            End Using
+            grid.EditingControl.Text = "0"
+        Next
         grid.CurrentCell = grid.Rows(0).Cells("PaymentDescription")
         grid.BeginEdit(True)
         grid.EditingControl.Text = New String("x"c, 51)

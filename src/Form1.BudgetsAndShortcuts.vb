@@ -82,12 +82,10 @@ Partial Public Class Form1
                 dwtransactions.Sort = "date DESC"
                 For i = 0 To dwtransactions.Count - 1
                     If i = 0 Then
-                        Dim dobd As Date = dwtransactions.Item(i).Row("date")
-                        d1 = dobd
+                        d1 = dwtransactions.Item(i).Row("date")
                     End If
                     If i = dwtransactions.Count - 1 Then
-                        Dim dobd As Date = dwtransactions.Item(i).Row("date")
-                        d2 = dobd
+                        d2 = dwtransactions.Item(i).Row("date")
                     End If
                 Next
                 dwtransactions.Dispose()
